@@ -470,7 +470,7 @@ Public Class LicenseFunctions
         Dim vReLUID As String = pReLUID.Replace("{", "").Replace("}", "").Replace("-", "")
 
         If vMacAParts.Length > 5 Then
-            For vIndex As Integer = 1 To 6
+            For vIndex As Integer = 0 To 5
                 Dim vMacAVal As Integer = Integer.Parse(vMacAParts(vIndex), Globalization.NumberStyles.HexNumber)
 
                 pCode &= vReLUID.Substring(vMacAVal Mod 32, 1)
@@ -487,7 +487,7 @@ Public Class LicenseFunctions
         Dim vReLUID As String = pReLUID.Replace("{", "").Replace("}", "").Replace("-", "")
 
         If vMacAParts.Length > 5 Then
-            For vIndex As Integer = 1 To 6
+            For vIndex As Integer = 0 To 5
                 Dim vMacAVal As Integer = Integer.Parse(vMacAParts(vIndex), Globalization.NumberStyles.HexNumber)
 
                 vCode &= vReLUID.Substring(vMacAVal Mod 32, 1)

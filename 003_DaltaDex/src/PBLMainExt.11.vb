@@ -377,7 +377,7 @@ Partial Public Class PBLMainExt
 
         Try
 
-            Dim oWinExportWebImageFile As WinPrinter = New WinPrinter
+            Dim oWinExportWebImageFile As WINPrinterSelect = New WINPrinterSelect
             oWinExportWebImageFile.Owner = WINMain
 
             oWinExportWebImageFile.PrinterName = Me.DefaultPrinter
@@ -414,7 +414,7 @@ Partial Public Class PBLMainExt
                     oPrintDocument.PrinterSettings.PrinterName = oWinExportWebImageFile.PrinterName
                     oPrintDocument.DefaultPageSettings.PaperSize = New PaperSize
                     ' Setting RawKind to A4 on a new PaperSize selects A4 paper.
-                    oPrintDocument.DefaultPageSettings.PaperSize.RawKind = Drawing.Printing.PaperKind.A4
+                    oPrintDocument.DefaultPageSettings.PaperSize.RawKind = System.Drawing.Printing.PaperKind.A4
 
                     AddHandler oPrintDocument.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
                                                              e.Graphics.DrawImage(System.Drawing.Image.FromStream(oMS), e.PageBounds.Location)

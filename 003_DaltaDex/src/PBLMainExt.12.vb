@@ -211,10 +211,9 @@ Partial Public Class PBLMainExt
                 ' The bytes are kept on the item, so SaveTRELDOCAR later skips the download.
                 pTRELDOCAR.Document = lTRELDOCARStructExt.Document
                 lPosition = "2.1"
-                ' The viewer reads TRELDOCAR.Document, so the fetched bytes are shown only when
-                ' pTRELDOCAR is the current TRELDOCAR. A Nothing document makes the MemoryStream
+                ' The viewer shows the fetched bytes. A Nothing document makes the MemoryStream
                 ' constructor throw, which is logged.
-                Commands = New CustomCommands(WINMain.pdfViewer, New System.IO.MemoryStream(TRELDOCAR.Document))
+                Commands = New CustomCommands(WINMain.pdfViewer, New System.IO.MemoryStream(pTRELDOCAR.Document))
                 lPosition = "2.2"
             End If
         Catch ex As Exception

@@ -132,7 +132,7 @@ Partial Public Class PBLMainExt
 
         Await Task.Run(
             Sub()
-
+                lTGLBReturnStruct = Thrift03Client.EIF00_RequestStockByArticleName_V0(Me.TRELCompa.fldRELUid, pArticleCollObs.ToList())
             End Sub)
 
         Return lTGLBReturnStruct
@@ -241,7 +241,7 @@ Partial Public Class PBLMainExt
                                     ' Articles are matched by code. Only the first matching
                                     ' identifier is used, and articles missing from the result
                                     ' keep their previous values.
-                                    Dim lEIFStockIdentifier = lEIFStockResult.TEIFStockIdentifierStructColl.FirstOrDefault(Function(item) item.TStockRequestIdentifier = lCartItemItem.TArticle.Code)
+                                    Dim lEIFStockIdentifier = lEIFStockResult.TEIFStockIdentifierStructColl.FirstOrDefault(Function(item) item.TStockRequestIdentifier = lCartItemItem.TArticle.Name)
 
                                     If lEIFStockIdentifier IsNot Nothing Then
 
@@ -314,7 +314,7 @@ Partial Public Class PBLMainExt
                                             ' 4.1
                                             lLogPrefix = "4.1"
 
-                                            Dim lEIFStockIdentifier = lEIFStockResult.TEIFStockIdentifierStructColl.FirstOrDefault(Function(item) item.TStockRequestIdentifier = lAlternativeArticle.Code)
+                                            lEIFStockIdentifier = lEIFStockResult.TEIFStockIdentifierStructColl.FirstOrDefault(Function(item) item.TStockRequestIdentifier = lAlternativeArticle.Name)
 
                                             If lEIFStockIdentifier IsNot Nothing Then
 
@@ -474,7 +474,7 @@ Partial Public Class PBLMainExt
 
         Await Task.Run(
             Sub()
-
+                lEIFStockResult = Thrift03Client.EIF00_GetStockResultByRequestUid_V0(Me.TRELCompa.fldRELUid, pStockRequestUid, False)
             End Sub)
 
         Return lEIFStockResult

@@ -474,7 +474,7 @@ Partial Public Class PBLMainExt
         End Get
         Set(value As String)
             pvSessionIdInformex = value
-            NotifyPropertyChanged("SessionIdCarDNA")
+            NotifyPropertyChanged("SessionIdInformex")
         End Set
     End Property
 
@@ -1192,11 +1192,9 @@ Partial Public Class PBLMainExt
     ''' bindings. The binary protocol writes over the HTTP transport, so protocol and transport must
     ''' belong together, and the client is built on that protocol.
     ''' </summary>
-    Public Property Thrift03HttpClientUri As String
     Public Property Thrift03Protocol As Thrift.Protocol.TBinaryProtocol
     Public Property Thrift03HttpClient As Thrift.Transport.THttpClient
     Private Property Thrift03Client As BTRF03ServiceSL.Client
-    Public Property Thrift03HttpClientUriDownloadServer As String
 #End Region 'Shopping Carts
 
 #Region "YQService"

@@ -441,7 +441,7 @@ Partial Public Class PBLMainExt
                 lMessage = "1.1"
                 ImageWebPageSource = pTArticle.ImageUrl
                 HasImageToShow = True
-                lTImageStruct = Thrift03Client.GetImageFromUri(pUnitUid:=Me.TRELCompa.fldRELUid,
+                lTImageStruct = Thrift03Client.GetImageFromUri(pRequestSource:=Me.TRELCompa.fldRELUid,
                                                                    pUri:=pTArticle.ImageUrl)
                 If lTImageStruct.TGLBReturnStruct.ReturnCode = 0 Then
                     pTArticle.ImageByteArraySource = lTImageStruct.Image
@@ -825,7 +825,7 @@ Partial Public Class PBLMainExt
 
                             ' The stock lookup runs on the thread pool and is not awaited. This
                             ' method returns before it finishes.
-                            Task.Run(AddressOf lGetStockInformationDoWorkEventArgs.StartProcess)
+                            Task.Run(Sub() GetStockInformation(lGetStockInformationDoWorkEventArgs.ArticleNames))
                         End If
 
                         ' Run background worker met args

@@ -368,7 +368,7 @@ Partial Public Class PBLMainExt
                         ' The stock lookup runs on the thread pool and is not awaited. The basket
                         ' write below does not wait for it, and its exceptions are not observed
                         ' here.
-                        Task.Run(Sub() GetStockInformationData(GetStockInformationDoWorkEventArgs))
+                        Task.Run(Sub() GetStockInformation(GetStockInformationDoWorkEventArgs.ArticleNames))
                     End If
 
                     If Ret = 0 Then

@@ -3,6 +3,7 @@ using Thrift;
 using Thrift.Collections;
 using Thrift.Protocol;
 using Thrift.Transport;
+using ServiceInterface.GlobalStructs;
 
 public partial class BTRF03ServiceSL
 {

@@ -257,7 +257,6 @@ public partial class BTRF03ServiceSL {
       oprot.Transport.Flush();
     }
 
-    protected delegate void ProcessFunction(int seqid, Thrift.Protocol.TProtocol iprot, Thrift.Protocol.TProtocol oprot);
   }
 
 

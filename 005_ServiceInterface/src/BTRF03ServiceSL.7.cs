@@ -1165,11 +1165,6 @@ public partial class BTRF03ServiceSL {
             }
         }
         
-        [System.Serializable]
-        public struct Isset {
-            public bool success;
-            public bool error;
-        }
         public BTRF03ServiceSL.ORD00_UpdateOrderPropertyValues_V0_result.Isset __isset;
         
         public ORD00_UpdateOrderPropertyValues_V0_result() {

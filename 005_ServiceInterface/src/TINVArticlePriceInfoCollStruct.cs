@@ -8,6 +8,7 @@ using Thrift;
 using Thrift.Collections;
 using Thrift.Protocol;
 using Thrift.Transport;
+using Com.Fenrofen.WMSArtiklServiceV101;
 
 /// <summary>
 /// Response wrapper holding a list of article price records. Only the return status with ID 2 is

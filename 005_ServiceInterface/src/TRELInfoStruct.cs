@@ -4,6 +4,7 @@ using Thrift;
 using Thrift.Collections;
 using Thrift.Protocol;
 using Thrift.Transport;
+using ServiceInterface.GlobalStructs;
 
 /// <summary>
 /// Wrapper that combines a status with company, department, employee and contact data. Only

@@ -4,7 +4,6 @@ using Thrift;
 using Thrift.Collections;
 using Thrift.Protocol;
 using Thrift.Transport;
-using ServiceInterface.BasicTypes;
 
 namespace ServiceInterface.GlobalStructs
 {

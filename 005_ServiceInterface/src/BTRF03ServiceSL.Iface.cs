@@ -1,0 +1,81 @@
+using System.Collections.Generic;
+using ServiceInterface.GlobalStructs;
+
+public partial class BTRF03ServiceSL
+{
+  public interface Iface
+  {
+    TINVPricelistEndpointCollStruct INV00_GetPricelistEnpointCollByRELUid_V0(string pRequestSource);
+    TARTTRANSStructColl GetWiuseBrandCollByRELPointer(string pRequestSource, string pRELUid);
+    long GetWiuseCategoryIdByRELPointer(string pRequestSource, string pRELPointerTable, string pRELPointerCD, long pRELPointerId);
+    List<short> REL00_GetWiuseRightsByRELUID_V0(string pRequestSource, string pRELUid);
+    List<short> GetWiuseParamsByRELPointer(string pRequestSource, string pRELPointerTable, string pRELPointerCD, long pRELPointerId);
+    TORDORDERCollStruct ORD00_GetOrdersByCustomerAndDateTimeRange_V2(string pRequestSource, double pStartDate, double pEndDate);
+    TORDORDERCollStruct ORD00_GetOrdersByTPRPPRPVAStruct(string pRequestSource, string pRELPointerTable, string pRELPointerCd, long pRELPointerId, TPRPPRPVAStruct pTPRPPRPVAStruct);
+    TORDORDERInfoStructExt ORD00_GetCompleteOrderAndDetailInformation(string pSource, long pOrderCategoryId, long pOrderId);
+    TORDORDERCollStruct ORD00_GetOrdersByCustomerAndArticleName(string pRequestSource, string pRELPointerTable, string pRELPointerCd, long pRELPointerId, string pArticleName);
+    TINVCustomerPricelistParamStruct INV00_GetPricelistParametersByRELUid_V0(string pRequestSource, string pBrand);
+    TWMSStockInformationStruct_V2 WMS01_GetStockInformationByArticleName_V2(string pSource, string pArticleName, long pArticleCategoryId);
+    TWMSStockInformationStruct_V2 WMS01_GetStockInformationByArticleName_V3(string pSource, string pArticleName);
+    TORD_ExternalOrdersStruct_V4 ORD00_SendOrder_V4(string pRequestSource, TORD_ExternalOrdersStruct_V4 pTORDORDERStruct);
+    TORD_ExternalOrdersStruct_V4 ORD00_SendOrder_V5(string pRequestSource, TORD_ExternalOrdersStruct_V4 pTORDORDERStruct);
+    TRELDOCARCollStruct GetDocsByPointerAndPeriod(string pRequestSource, string pPointerTable, string pPointerCD, long pPointerId, double pBeginDate, double pEndDate);
+    TRELDOCARStructExt GetDocumentByDocGUID(string pRequestSource, string pDocGUID);
+    TINVArticlePriceInfoCollStruct INV00_CalculatePricesFromListOfArticlesWithAlternatives_V2(string pSource, long pArticleCategoryId, long pSalesCategoryId, string pCurrency, bool pSearchForAlternatives, bool pIsAlphaScaleOrder, string pCountry, string pLanguage, TINVArticlePriceInfoCollStruct pTINVArticlePriceInfoCollStruct);
+    TINVArticlePriceInfoCollStruct_V2 WIU00_CalculateArticlePricesInclAlternatives_V2(string pSource, string pCurrency, bool pSearchForAlternatives, bool pIsAlphaScaleOrder, string pCountry, string pLanguage, TINVArticlePriceInfoCollStruct_V2 pTINVArticlePriceInfoCollStruct_V2);
+    TWMSPPReservedStruct WIU00_PPSetReservedArticle_V0(string pUnitUid, string pPromoUID, string pArticleName, short pReservedQuantity);
+    TGLBReturnStruct WIU00_PPSetReleaseReserved_V0(string pUnitUid, string pPromoUID);
+    TWIUCompaCollStruct WIU00_GetWIUCompaCollObsByEmail_V0(string pEMailAddress);
+    TGLBReturnStruct WIU00_RegisterWIUCompa_V0(TWIUCompaStruct pTWIUCompaStruct, bool pIsNewCustomer);
+    TGLBReturnStruct WIU00_UnregisterWIUCompa_V0(string pRELUid, string pRegistrationEmail);
+    TGLBReturnStruct WIU00_CreateRELDepar_V0(string pRELUid, TRELDEPARStruct pTRELDEPARStruct);
+    TGLBReturnStruct WIU00_UpdateRELDeparStateCd_V0(string pRELUid, string pStateCd, long pDeparId);
+    TRELDEPARStructColl WIU00_GetDeliveryAddressesByRELUid_V0(string pRELUid);
+    TWIUKeyPerformanceIndexesStruct WIU00_GetKeyPerformanceIndexes_V0(string pRELUid);
+    TWMSRETRSCollStruct GetWMSRETRSCollForCustomer(string pCustPointerTable, string pCustPointerCd, long pCustPointerId);
+    TWMSRETRNStructCollExt GetRetourCollOfCustomer(string pCustPointerTable, string pCustPointerCd, long pCustPointerId, double pStartDate);
+    TGLBReturnStruct AddRetourReasonWithExtraInfo(string pUniqueId, string pReasonCode, string pCommentCust, short pQuantity, byte[] pImageOfPacking, byte[] pImageOfPart, string pRetourOrderXML);
+    TWMSReturnInfoCollStruct GetUNIASInformationForCustomer(string pRequestSource, string pUniqueId);
+    TWMSRETRSCollStruct GetWMSRETRSCollOfLanguageCd(string pLanguageCd);
+    TGLBReturnStruct EIF00_RequestStockByArticleName_V0(string pRELUid, List<string> pArticleNameArray);
+    TEIFStockResultStruct EIF00_GetStockResultByRequestUid_V0(string pRELUid, string pRequestUid, bool pSummarize);
+    TEIFStockStatisticsStruct EIF00_GetStockStatistics_V0();
+    TARTTRANSStructColl GetARTTransCollByType(string pRequestSource, string pType);
+    TImageStruct GetImageFromUri(string pRequestSource, string pUri);
+    TGLBReturnStruct ART02_RegistrateSearchByVIN(string pSource, string pRELPointerTable, string pRELPointerCd, long pRELPointerId, string pVIN, short pSearchPlatform);
+    TARTARTICStructColl ART02_GetARTArticCollObsByNameFromRepository(string pRequestSource, short pLimit, string pSearchName);
+    TINVRELCPStruct INV00_GetINVPriceGroupByRelAndCat(string pSource, string pRELPointerTable, string pRELPointerCd, long pRELPointerId, long pTBL_ARTCATEG_ID);
+    string INV00_GetCustomerCurrencyByRELUid_V0(string pRequestSource);
+    TGLBReturnStruct INV00_AssignRelationToPriceGroup_V1(string pSource, string pRELPointerTable, string pRELPointerCd, long pRELPointerId, long pCategoryId, string pCountryCode);
+    TBINVPricingGroupInfoSLTCollStruct_V1 CalculateArticlePricesFromListOfArticles_V1(string pSource, string pCustRELPointerTable, string pCustRELPointerCd, long pCustRELPointerId, long pArticleCategoryId, long pSalesCategoryId, string pCurrency, TBINVPricingGroupInfoSLTCollStruct_V1 pTBINVPricingGroupInfoSLTColl_V1);
+    TBINVAutomotiveWithAltersPricingGroupInfoSLTStruct_V4 GetAlternativePriceCollByOriginalArticleName_V3(string pSource, string pArticleName, string pCustRELPointerTable, string pCustRELPointerCd, long pCustRELPointerId, long pArticleCategoryId, long pSalesCategory, string pCurrency, string pCountry, string pLanguage);
+    TORD_LicenseRequestStruct RequestLicense(string pRequestSource, string pReleaseVersion, string pCountryCode, string pVATNumber, string pDeviceName, string pWindowsUsername, string pRequestCode);
+    TORDORDEDCustomerStatusStruct ORD00_GetOrderLineStatusForCustomer(string pSource, long pOrderCategoryId, long pOrderId, long pOrderlineId);
+    TORDLINHDCollStruct ORD00_GetKeepOrCancels_V0(string pRequestSource);
+    TGLBReturnStruct ORD00_KeepOrCancelOrderLine_V0(string pRequestSource, string pAction, TORDLINHDStruct pTORDLINHDStruct);
+    TORD_ExternalOrdersStruct_V3 ORD00_SendOrder_V3(string pRequestSource, TORD_ExternalOrdersStruct_V3 pTORDORDERStruct);
+    TGLBReturnStruct ORD00_UpdateOrderStatus_V1(string pRequestSource, long pCategoryId, long pOrderId, string pSecurityCode, long pNewOrderState);
+    TGLBReturnStruct ORD00_UpdateOrderPropertyValues_V0(string pRequestSource, long pCategoryId, long pOrderId, TPRPPRPVAStructColl pTPRPPRPVAStructColl);
+    TORDORDERCollStruct ORD00_GetOrdersByCustomerAndDateTimeRange(string pRequestSource, string pRELPointerTable, string pRELPointerCd, long pRELPointerId, double pStartDate, double pEndDate);
+    TORDORDERInfoStructExt_V2 ORD00_GetCompleteOrderAndDetailInformation_V2(string pSource, long pOrderCategoryId, long pOrderId);
+    TRELCOMPAStruct GetRELCompaByRelUid(string pRequestSource, string pRelationUid);
+    TRELRelationInfoStructColl GetChildrenByRelPointer(string pRequestSource, string pRELPointerTable, string pRELPointerCd, long pRELPointerId);
+    TRELInfoStruct REL00_LogInAccount_V1(string pEmail, string pPassword);
+    TRELTokenStruct REL00_SetTokenForAccount_V1(string pEmail);
+    TRELTokenStruct REL00_GetTokenForAccount_V1(string pEmail);
+    TRELTokenStruct REL00_UpdatePasswordByToken_V1(string pEmail, string pToken, string pPassword, string pPasswordVerify);
+    TGLBReturnStruct REL00_ActivateAccount_V1(string pEmail, string pToken);
+    TRELInfoStruct REL00_CreateAccount_V1(TRELCOMPAStruct_V1 pTRELCOMPA, TRELDEPARStruct pTRELDEPAR, TRELEMPLOStruct pTRELEMPLO, TRELCONTAStructColl pTRELCONTAStructColl, string pEmail, string pPassword);
+    TGLBReturnStruct REL00_UpdateAccount_V1(TRELCOMPAStruct_V1 pTRELCOMPA, TRELDEPARStruct pTRELDEPAR, TRELEMPLOStruct pTRELEMPLO, TRELCONTAStructColl pTRELCONTAStructColl, string pEmail, string pPassword);
+    TRELInfoStruct REL00_GetAccount_V1(long pCompanyId);
+    TRELSearchCollStruct REL00_SearchForRelation_V1(short pSearchOn, long pcategoryId, string pPointerTable, string pPointerCd, long pPropertyId, string pSearchText, int pLimit);
+    TRELCOMPAStruct_V1 GetCompanyOfPRPRelationUId_V1(string pRelationUid);
+    string GetRELResouEndpointByRelationGuid(string pRELUid, string pResourceGroup, string pResource);
+    TRELCOMPAStruct GetCompanyOfPRPRelationUId(string pRelationUid);
+    TGLBReturnStruct WIU00_SetCurrentWiuseVersionForRELCompa(string pRequestSource, string pTCurrentVersion);
+    string WIU00_GetNews(string pRequestSource, string pLanguage);
+    string WIU00_GetBatteriesWebPageSource_V1(string pRequestSource, string pLanguage);
+    string WIU00_GetFtpPathForOrderImages(string pRequestSource);
+    TGLBReturnStruct WIU00_GetEndpointForDownloads_V0(string pRequestSource);
+  }
+}

@@ -1,0 +1,158 @@
+using System;
+using System.Collections.Generic;
+using System.Text;
+using Thrift;
+using Thrift.Collections;
+using Thrift.Protocol;
+using Thrift.Transport;
+
+/// <summary>
+/// Wrapper around a list of TRELRelationInfoStruct with the call status. The status is required.
+/// </summary>
+#if (!SILVERLIGHT)
+[Serializable]
+#endif
+public class TRELRelationInfoStructColl : TBase
+{
+  private List<TRELRelationInfoStruct> _TRELRelationInfoStructColl_;
+
+  #if (!SILVERLIGHT)
+  [Serializable]
+  #endif
+  public struct Isset {
+    public bool TRELRelationInfoStructColl_;
+  }
+
+  public TGLBReturnStruct TGLBReturn { get; set; }
+
+  public List<TRELRelationInfoStruct> TRELRelationInfoStructColl_
+  {
+    get
+    {
+      return _TRELRelationInfoStructColl_;
+    }
+    set
+    {
+      __isset.TRELRelationInfoStructColl_ = true;
+      this._TRELRelationInfoStructColl_ = value;
+    }
+  }
+
+  public Isset __isset;
+
+  public TRELRelationInfoStructColl() {
+  }
+
+  public TRELRelationInfoStructColl(TGLBReturnStruct TGLBReturn) : this() {
+    this.TGLBReturn = TGLBReturn;
+  }
+
+  public void Read (TProtocol iprot)
+  {
+    iprot.IncrementRecursionDepth();
+    try
+    {
+      TField field;
+      iprot.ReadStructBegin();
+      bool isset_TGLBReturn = false;
+      while (true)
+      {
+        field = iprot.ReadFieldBegin();
+        if (field.Type == TType.Stop) { 
+          break;
+        }
+        switch (field.ID)
+        {
+          case 1:
+            if (field.Type == TType.Struct) {
+              TGLBReturn = new TGLBReturnStruct();
+              TGLBReturn.Read(iprot);
+              isset_TGLBReturn = true;
+            } else { 
+              TProtocolUtil.Skip(iprot, field.Type);
+            }
+            break;
+          case 2:
+            if (field.Type == TType.List) {
+              {
+                TRELRelationInfoStructColl_ = new List<TRELRelationInfoStruct>();
+                TList _list1 = iprot.ReadListBegin();
+                for( int _i2 = 0; _i2 < _list1.Count; ++_i2)
+                {
+                  TRELRelationInfoStruct _elem2;
+                  _elem2 = new TRELRelationInfoStruct();
+                  _elem2.Read(iprot);
+                  TRELRelationInfoStructColl_.Add(_elem2);
+                }
+                iprot.ReadListEnd();
+              }
+            } else { 
+              TProtocolUtil.Skip(iprot, field.Type);
+            }
+            break;
+          default: 
+            TProtocolUtil.Skip(iprot, field.Type);
+            break;
+        }
+        iprot.ReadFieldEnd();
+      }
+      iprot.ReadStructEnd();
+      if (!isset_TGLBReturn)
+        throw new TProtocolException(TProtocolException.INVALID_DATA);
+    }
+    finally
+    {
+      iprot.DecrementRecursionDepth();
+    }
+  }
+
+  public void Write(TProtocol oprot) {
+    oprot.IncrementRecursionDepth();
+    try
+    {
+      TStruct struc = new TStruct("TRELRelationInfoStructColl");
+      oprot.WriteStructBegin(struc);
+      TField field = new TField();
+      field.Name = "TGLBReturn";
+      field.Type = TType.Struct;
+      field.ID = 1;
+      oprot.WriteFieldBegin(field);
+      TGLBReturn.Write(oprot);
+      oprot.WriteFieldEnd();
+      if (TRELRelationInfoStructColl_ != null && __isset.TRELRelationInfoStructColl_) {
+        field.Name = "TRELRelationInfoStructColl_";
+        field.Type = TType.List;
+        field.ID = 2;
+        oprot.WriteFieldBegin(field);
+        {
+          oprot.WriteListBegin(new TList(TType.Struct, TRELRelationInfoStructColl_.Count));
+          foreach (TRELRelationInfoStruct _iter3 in TRELRelationInfoStructColl_)
+          {
+            _iter3.Write(oprot);
+          }
+          oprot.WriteListEnd();
+        }
+        oprot.WriteFieldEnd();
+      }
+      oprot.WriteFieldStop();
+      oprot.WriteStructEnd();
+    }
+    finally
+    {
+      oprot.DecrementRecursionDepth();
+    }
+  }
+
+  public override string ToString() {
+    StringBuilder __sb = new StringBuilder("TRELRelationInfoStructColl(");
+    __sb.Append("TGLBReturn: ");
+    __sb.Append(TGLBReturn== null ? "<null>" : TGLBReturn.ToString());
+    if (TRELRelationInfoStructColl_ != null && __isset.TRELRelationInfoStructColl_) {
+      __sb.Append(", TRELRelationInfoStructColl_: ");
+      __sb.Append(TRELRelationInfoStructColl_);
+    }
+    __sb.Append(")");
+    return __sb.ToString();
+  }
+
+}
