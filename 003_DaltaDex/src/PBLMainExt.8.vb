@@ -813,7 +813,7 @@ Einde:
 
                     For Each TArt As TARTTransExt In TBrandCollobs
 
-                        If Not (From Item In TINVPRLSTCollObsDownloaded Where Item.Brand = TArt.fldShortCode).Any Then
+                        If Not (From Item In TINVPRLSTCollObsDownloaded Where Item.fldBrand = TArt.fldShortCode).Any Then
 
                             ErrorLocation = "2.2"
 

@@ -241,7 +241,7 @@ Public Class TShoppingCartType
         End Get
         Set(value As TSearchMethodEnum)
             pvTSearchMethod = value
-            NotifyPropertyChanged("ArticleSearchMethod")
+            NotifyPropertyChanged("TSearchMethod")
             ' CanEditReference is derived from TSearchMethod, so it is raised here.
             NotifyPropertyChanged("CanEditReference")
         End Set

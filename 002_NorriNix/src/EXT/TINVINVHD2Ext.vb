@@ -288,12 +288,10 @@ Public Class TINVINVHD2Ext
     End Sub
 
     ''' <summary>
-    ''' The parameter is ByRef because the method replaces the caller's variable with a new object.
-    ''' Whatever the caller passed in is discarded, not filled. The members are then set late-bound,
-    ''' so their names are only resolved at run time.
+    ''' Fills the object the caller passes in. The members are set late-bound, so their names are
+    ''' only resolved at run time.
     ''' </summary>
     Public Sub FillStructThrift(ByRef pTINVINVHD2Struct As Object)
-        pTINVINVHD2Struct = New Object
         pTINVINVHD2Struct.fldInvoiceId = fldInvoiceId
         pTINVINVHD2Struct.fldInvoiceNr = fldInvoiceNr
         pTINVINVHD2Struct.fldTBL_INVTY00 = fldTBL_INVTY00
@@ -429,7 +427,6 @@ Public Class TINVINVHD2Ext
     End Sub
 
     Public Sub FillStructThrift_V1(ByRef pTINVINVHD2Struct As Object)
-        pTINVINVHD2Struct = New Object
         pTINVINVHD2Struct.fldInvoiceId = fldInvoiceId
         pTINVINVHD2Struct.fldInvoiceNr = fldInvoiceNr
         pTINVINVHD2Struct.fldTBL_INVTY00 = fldTBL_INVTY00
@@ -568,7 +565,6 @@ Public Class TINVINVHD2Ext
     End Sub
 
     Public Sub FillStructThrift_V2(ByRef pTINVINVHD2Struct As Object)
-        pTINVINVHD2Struct = New Object
         pTINVINVHD2Struct.fldInvoiceId = fldInvoiceId
         pTINVINVHD2Struct.fldInvoiceNr = fldInvoiceNr
         pTINVINVHD2Struct.fldTBL_INVTY00 = fldTBL_INVTY00
@@ -709,7 +705,6 @@ Public Class TINVINVHD2Ext
     End Sub
 
     Public Sub FillStructThrift_V3(ByRef pTINVINVHD2Struct As Object)
-        pTINVINVHD2Struct = New Object
         pTINVINVHD2Struct.fldInvoiceId = fldInvoiceId
         pTINVINVHD2Struct.fldInvoiceNr = fldInvoiceNr
         pTINVINVHD2Struct.fldTBL_INVTY00 = fldTBL_INVTY00
