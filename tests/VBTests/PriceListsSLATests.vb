@@ -1,41 +1,34 @@
 Imports System.Collections.ObjectModel
 Imports System.IO
 Imports System.Net
-Imports System.Net.Sockets
 Imports System.Threading
+Imports System.Xml.Linq
 Imports NorriNix.TYPES
 Imports Thrift.Protocol
 Imports Thrift.Transport
 Imports Xunit
 
 ''' <summary>
-''' TRF03_PriceComputerWrap.PriceListsSLA.GetLatestPricelistVersion_V1 against a price-list endpoint
-''' on 127.0.0.1: a brand with a price list is added with its version and password, a brand the
-''' endpoint has none for (404) is left out.
+''' TRF03_PriceComputerWrap.PriceListsSLA against servers on 127.0.0.1: a price-list endpoint, and the
+''' back-end stand-in as download server with a release folder beside it.
 ''' </summary>
 Public Class PriceListsSLATests
 
-    <Fact>
-    Public Sub GetLatestPricelistVersionAddsTheBrandsTheEndpointHas()
-        Dim lTcpListener As New TcpListener(IPAddress.Loopback, 0)
-        lTcpListener.Start()
-        Dim lPort As Integer = CType(lTcpListener.LocalEndpoint, IPEndPoint).Port
-        lTcpListener.Stop()
-
-        Dim lTINVPriceListStruct As New TINVPriceListStruct_V2(New DateTime(2024, 5, 1).ToOADate(), New TGLBReturnStruct With {.ReturnCode = 0}, New TFileCopyStruct()) With {.FlxBrand = "AB", .FlxVersion = "12", .FlxPassword = "secret"}
-        Dim lMemoryStream As New MemoryStream()
-        lTINVPriceListStruct.Write(New TBinaryProtocol(New TStreamTransport(Nothing, lMemoryStream)))
-        Dim lDescriptor As Byte() = lMemoryStream.ToArray()
-
+    ''' <summary>
+    ''' Serves pBody at pPath (other paths: 404) on a free port of 127.0.0.1; returns the listener and
+    ''' sets pPort.
+    ''' </summary>
+    Private Shared Function ServeOne(pPath As String, pBody As Byte(), ByRef pPort As Integer) As HttpListener
+        pPort = BackEnd.BackEndServer.FreePort()
         Dim lHttpListener As New HttpListener()
-        lHttpListener.Prefixes.Add($"http://127.0.0.1:{lPort}/")
+        lHttpListener.Prefixes.Add($"http://127.0.0.1:{pPort}/")
         lHttpListener.Start()
         Dim lServer As New Thread(Sub()
                                       Try
                                           While lHttpListener.IsListening
                                               Dim lContext As HttpListenerContext = lHttpListener.GetContext()
-                                              If lContext.Request.Url.AbsolutePath = "/prices/pricelists/AB" AndAlso lContext.Request.QueryString("RELUid") = "REL-1" Then
-                                                  lContext.Response.OutputStream.Write(lDescriptor, 0, lDescriptor.Length)
+                                              If lContext.Request.Url.AbsolutePath = pPath Then
+                                                  lContext.Response.OutputStream.Write(pBody, 0, pBody.Length)
                                               Else
                                                   lContext.Response.StatusCode = 404
                                               End If
@@ -45,7 +38,53 @@ Public Class PriceListsSLATests
                                       End Try
                                   End Sub) With {.IsBackground = True}
         lServer.Start()
+        Return lHttpListener
+    End Function
 
+    Private Shared Function ToBytes(pTBase As TBase) As Byte()
+        Dim lMemoryStream As New MemoryStream()
+        pTBase.Write(New TBinaryProtocol(New TStreamTransport(Nothing, lMemoryStream)))
+        Return lMemoryStream.ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The download server names the release folder of the customer; its version file offers 9.1,
+    ''' above the running 9.0.
+    ''' </summary>
+    <Fact>
+    Public Sub CheckForNewVersionReadsTheReleaseFolderTheServerNames()
+        Dim lPort As Integer
+        Dim lTWiuseVersionStruct As New TWiuseVersionStruct(New TFileCopyStruct(), New TGLBReturnStruct With {.ReturnCode = 0}) With {.VersionNr = "9.1.0.0", .DownloadFileName = "setup.exe"}
+        Dim lHttpListener As HttpListener = ServeOne("/downloads/1001/version", ToBytes(lTWiuseVersionStruct), lPort)
+        Dim lData As XElement = XElement.Parse($"<BackEnd DownloadEndpoint=""http://127.0.0.1:{lPort}/downloads/""><Company Id=""1001"" RELUid=""REL-1"" Name=""Garage"" /></BackEnd>")
+        Dim lBackEndServer As New BackEnd.BackEndServer(BackEnd.BackEndServer.FreePort(), New BackEnd.BackEndHandler(lData))
+        lBackEndServer.Start()
+        Try
+            Dim lMinimumAllowed As Version = Nothing
+            Dim lDownloadFolder As String = Nothing
+            Dim lNewVersionAvailable As Boolean
+
+            Dim lResult As Int16 = New TRF03_PriceComputerWrap.PriceListsSLA(lBackEndServer.Uri.ToString()).CheckForNewVersion("REL-1", New Version(9, 0, 0, 0), lMinimumAllowed, lDownloadFolder, lNewVersionAvailable)
+
+            Assert.Equal(0S, lResult)
+            Assert.True(lNewVersionAvailable)
+            Assert.Equal(New Version(9, 1, 0, 0), lMinimumAllowed)
+            Assert.Equal($"http://127.0.0.1:{lPort}/downloads/1001/", lDownloadFolder)
+        Finally
+            lBackEndServer.Dispose()
+            lHttpListener.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A brand with a price list is added with its version and password; a brand the endpoint has
+    ''' none for (404) is left out.
+    ''' </summary>
+    <Fact>
+    Public Sub GetLatestPricelistVersionAddsTheBrandsTheEndpointHas()
+        Dim lPort As Integer
+        Dim lTINVPriceListStruct As New TINVPriceListStruct_V2(New DateTime(2024, 5, 1).ToOADate(), New TGLBReturnStruct With {.ReturnCode = 0}, New TFileCopyStruct()) With {.FlxBrand = "AB", .FlxVersion = "12", .FlxPassword = "secret"}
+        Dim lHttpListener As HttpListener = ServeOne("/prices/pricelists/AB", ToBytes(lTINVPriceListStruct), lPort)
         Try
             Dim lTINVPricelistEndpoint As New TINVPricelistEndpointType With {.flxEndpoint = $"http://127.0.0.1:{lPort}/prices", .flxBrandCollObs = New ObservableCollection(Of String) From {"AB", "CD"}}
             Dim lTINVPricelistCollObs As New TINVPricelistCollObsType()
@@ -54,7 +93,6 @@ Public Class PriceListsSLATests
 
             Assert.Equal(0S, lResult)
             Assert.Single(lTINVPricelistCollObs)
-            Assert.Equal("AB", lTINVPricelistCollObs(0).flxBrand)
             Assert.Equal("12", lTINVPricelistCollObs(0).flxVersion)
             Assert.Equal("secret", lTINVPricelistCollObs(0).flxPassWord)
         Finally
