@@ -163,7 +163,7 @@ Partial Public Class PBLMainExt
 
 
             ' These run whatever result the steps above returned.
-            TRELDOCARCollObs = New EXT.TRELDOCARCollObsExt()
+            TRELDOCARCollObs = New LyREL_TYPES.EXT.TRELDOCARCollObsExt()
 
             ActiveStockRequestDict = New Dictionary(Of String, Date)
             RequestSupplierStockArticleCollObs = New ObservableCollection(Of String)

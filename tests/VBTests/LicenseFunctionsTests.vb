@@ -1,0 +1,51 @@
+Imports System.IO
+Imports DaltaDex
+Imports Xunit
+
+''' <summary>
+''' D3: LicenseFunctions of 003_DaltaDex, reached through the DaltaDex assembly: the request code
+''' the supplier needs, and a licence file that is none. No test makes a licence or a key.
+''' </summary>
+Public Class LicenseFunctionsTests
+
+    Private Const MacAddress As String = "00-1A-2B-3C-4D-5E"
+    Private Const RelationUID As String = "{0F1E2D3C-4B5A-6978-8796-A5B4C3D2E1F0}"
+
+    <Fact>
+    Public Sub GeneratedRequestCodeIsValid()
+        Dim lLicenseFunctions As New LicenseFunctions
+        Dim lCode As String = Nothing
+
+        lLicenseFunctions.GenerateRequestCode(MacAddress, RelationUID, lCode)
+
+        Assert.Equal(6, lCode.Length)
+        Assert.True(lLicenseFunctions.RequestCodeValid(MacAddress, RelationUID, lCode))
+    End Sub
+
+    <Fact>
+    Public Sub ChangedRequestCodeIsRefused()
+        Dim lLicenseFunctions As New LicenseFunctions
+        Dim lCode As String = Nothing
+        lLicenseFunctions.GenerateRequestCode(MacAddress, RelationUID, lCode)
+
+        Dim lChangedCode As String = lCode.Substring(0, 5) & If(lCode(5) = "0"c, "1", "0")
+
+        Assert.False(lLicenseFunctions.RequestCodeValid(MacAddress, RelationUID, lChangedCode))
+    End Sub
+
+    <Fact>
+    Public Sub PlainTextFileIsNoLicense()
+        Dim lPath As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".LIC")
+        Dim lValue As String = String.Empty
+        File.WriteAllText(lPath, "[REL.RelationUID]" & RelationUID & Environment.NewLine & "[WIUSE.DeviceUID]DaltaDex" & Environment.NewLine)
+        Try
+            Dim lReturnCode As Short = LicenseFunctions.GetLicenseKeyValue(lPath, "LyORD00L", "REL", "RelationUID", lValue)
+
+            Assert.Equal(-1S, lReturnCode)
+            Assert.Equal(String.Empty, lValue)
+        Finally
+            File.Delete(lPath)
+        End Try
+    End Sub
+
+End Class
