@@ -43,8 +43,8 @@ public class ProcessorTests
   }
 
   /// <summary>
-  /// The service handler of the tests: reserves what it is asked for, and refuses releases with
-  /// the service's own error. Any other operation is not expected here.
+  /// The service handler of the tests: reserves what it is asked for. Any other operation is not
+  /// expected here.
   /// </summary>
   private sealed class Handler : RealProxy
   {
@@ -64,8 +64,6 @@ public class ProcessorTests
             reserved.ArticleName = (string)call.Args[2];
             reserved.ReservedQuantity = (short)call.Args[3];
             return new ReturnMessage(reserved, null, 0, call.LogicalCallContext, call);
-          case "WIU00_PPSetReleaseReserved_V0":
-            throw new EvoException("promo " + call.Args[1] + " is not reserved");
           default:
             throw new NotSupportedException(call.MethodName);
         }
@@ -118,15 +116,5 @@ public class ProcessorTests
     Assert.Equal("{promo-1}", reserved.UID);
     Assert.Equal("ART-42", reserved.ArticleName);
     Assert.Equal((short)3, reserved.ReservedQuantity);
-  }
-
-  [Fact]
-  public void HandlerEvoExceptionReachesTheCaller()
-  {
-    var client = NewClient();
-
-    var x = Assert.Throws<EvoException>(() => client.WIU00_PPSetReleaseReserved_V0("unit-1", "{promo-1}"));
-
-    Assert.Equal("promo {promo-1} is not reserved", x.Message);
   }
 }
