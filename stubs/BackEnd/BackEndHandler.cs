@@ -1,7 +1,7 @@
 // Stand-in for the back-end server that BTRF03ServiceSL.Client talks to (the maker's server is not in
 // the project): the service logic behind BTRF03ServiceSL.Iface. It keeps what it is sent in memory
-// (orders, their property values, reservations, accounts, registrations, returns, VIN searches,
-// stock requests, licence requests, reported versions) and answers from that and from the data file
+// (orders, their property values, reservations, accounts, VIN searches, stock requests, licence
+// requests, reported versions) and answers from that and from the data file
 // beside it (backend-data.xml). Operations that nothing in the project calls raise an EvoException
 // saying that the stand-in does not serve them.
 using System;
@@ -30,8 +30,6 @@ namespace BackEnd
     private readonly Dictionary<string, Reservation> reservations = new Dictionary<string, Reservation>(StringComparer.OrdinalIgnoreCase);
     private readonly Dictionary<string, Account> accounts = new Dictionary<string, Account>(StringComparer.OrdinalIgnoreCase);
     private readonly Dictionary<string, List<string>> stockRequests = new Dictionary<string, List<string>>(StringComparer.OrdinalIgnoreCase);
-    private readonly List<TWIUCompaStruct> registrations = new List<TWIUCompaStruct>();
-    private readonly List<TWMSRETRNStructExt> returns = new List<TWMSRETRNStructExt>();
     private long nextOrderId = 100001;
 
     public BackEndHandler(XElement data)
@@ -396,60 +394,6 @@ namespace BackEnd
       };
     }
 
-    public TGLBReturnStruct ORD00_UpdateOrderPropertyValues_V0(string pRequestSource, long pCategoryId, long pOrderId, TPRPPRPVAStructColl pTPRPPRPVAStructColl)
-    {
-      Order o = FindOrder(pRequestSource, pCategoryId, pOrderId);
-      if (o == null)
-        return Fail(-1, "No order " + pCategoryId + "/" + pOrderId);
-      lock (gate)
-      {
-        List<TPRPPRPVAStruct> values = Props(pTPRPPRPVAStructColl).ToList();
-        o.Properties.RemoveAll(p => values.Any(v => v.FldPRPPR_ID == p.FldPRPPR_ID));
-        o.Properties.AddRange(values);
-        return Ok(values.Count + " property values updated on order " + pOrderId);
-      }
-    }
-
-    // ---- returns ----
-
-    public TGLBReturnStruct AddRetourReasonWithExtraInfo(string pUniqueId, string pReasonCode, string pCommentCust, short pQuantity, byte[] pImageOfPacking, byte[] pImageOfPart, string pRetourOrderXML)
-    {
-      long uid;
-      long.TryParse(pUniqueId, out uid);
-      lock (gate)
-      {
-        Order o = orders.FirstOrDefault(x => x.Lines.Any(l => l.FldUniqueId == uid));
-        if (o == null)
-          return Fail(-1, "No order line " + pUniqueId);
-        TORDORDEDStruct line = o.Lines.First(l => l.FldUniqueId == uid);
-        double left = line.FldQuantityOrdered - returns.Where(r => r.TWMSRETRNStruct.FldORDOrderLine == line.FldOrderLine && r.TWMSRETRNStruct.FldORDOrderId == line.FldOrderId).Sum(r => r.TWMSRETRNStruct.FldQuantity);
-        if (pQuantity <= 0 || pQuantity > left)
-          return Fail(-2, "At most " + left + " of " + line.FldArticleName + " can be returned");
-        long reason;
-        long.TryParse(pReasonCode, out reason);
-        var r0 = new TWMSRETRNStruct
-        {
-          FldUNIQUEID = Guid.NewGuid().ToString("B"), FldCustPointerTable = "RELCOMPA", FldCustPointerCd = "CompaId", FldCustPointerId = L(o.Company, "Id"),
-          FldName = line.FldArticleName, FldQuantity = pQuantity, FldORDCategoryId = line.FldCategoryId, FldORDOrderId = line.FldOrderId,
-          FldORDOrderLine = line.FldOrderLine, FldReasonCode = reason, FldDateTimeReg = DateTime.Now.ToOADate(), FldCommentCust = pCommentCust ?? "",
-          FldCommentSuppl = "", FldDummy_192 = "", TGLBReturn = Ok("")
-        };
-        XElement why = data.Elements("ReturnReason").FirstOrDefault(x => S(x, "Code") == pReasonCode && S(x, "LanguageCd") == S(o.Company, "LanguageCd"));
-        returns.Add(new TWMSRETRNStructExt { TWMSRETRNStruct = r0, Reason = S(why, "Description"), RejectedReason = "" });
-        return Ok(r0.FldUNIQUEID);
-      }
-    }
-
-    public TWMSRETRNStructCollExt GetRetourCollOfCustomer(string pCustPointerTable, string pCustPointerCd, long pCustPointerId, double pStartDate)
-    {
-      lock (gate)
-        return new TWMSRETRNStructCollExt
-        {
-          TGLBReturn = Ok(""),
-          TWMSRETRNStructColl = returns.Where(r => r.TWMSRETRNStruct.FldCustPointerId == pCustPointerId && r.TWMSRETRNStruct.FldDateTimeReg >= pStartDate).ToList()
-        };
-    }
-
     // ---- documents ----
 
     public TRELDOCARCollStruct GetDocsByPointerAndPeriod(string pRequestSource, string pPointerTable, string pPointerCD, long pPointerId, double pBeginDate, double pEndDate)
@@ -482,17 +426,6 @@ namespace BackEnd
       {
         FlxTGLBReturn = Ok(""),
         FlxTINVPricelistEndpointStructColl = c.Elements("PricelistEndpoint").Select(e => new TINVPricelistEndpointStruct { FlxEndpointId = L(e, "Id"), FlxEndpoint = S(e, "Endpoint"), FlxBrandCollObs = List(e, "Brands").ToList() }).ToList()
-      };
-    }
-
-    public TINVCustomerPricelistParamStruct INV00_GetPricelistParametersByRELUid_V0(string pRequestSource, string pBrand)
-    {
-      XElement c = CompanyOf(pRequestSource);
-      bool allowed = Rights(c)[4] == 1 && c.Elements("PricelistEndpoint").Any(e => List(e, "Brands").Contains(pBrand, StringComparer.OrdinalIgnoreCase));
-      return new TINVCustomerPricelistParamStruct
-      {
-        FlxBrand = pBrand, FlxCustomerId = L(c, "Id"), FlxCategoryId = L(c, "SalesCategoryId"), FlxINVPRGRP00_ID = L(c, "SalesCategoryId"),
-        FlxCustomerSpecificPricelist = false, FlxBrandAllowed = allowed, FlxTGLBReturn = allowed ? Ok("") : Fail(-1, "No price list of " + pBrand + " for " + S(c, "Name"))
       };
     }
 
@@ -532,19 +465,6 @@ namespace BackEnd
       }
     }
 
-    public TRELTokenStruct REL00_SetTokenForAccount_V1(string pEmail)
-    {
-      lock (gate)
-      {
-        Account a;
-        if (!accounts.TryGetValue(pEmail ?? "", out a))
-          return Token(pEmail, null, Fail(-1, "No account for " + pEmail));
-        a.Token = NewToken();
-        a.TokenValidUntil = DateTime.Now.AddDays(1);
-        return Token(pEmail, a, Ok(""));
-      }
-    }
-
     public TRELTokenStruct REL00_GetTokenForAccount_V1(string pEmail)
     {
       lock (gate)
@@ -575,84 +495,6 @@ namespace BackEnd
         if (!accounts.TryGetValue(pEmail ?? "", out a) || a.PasswordHash != Hash(pPassword))
           return NoAccount(pEmail ?? "", Fail(-1, "E-mail address or password is wrong"));
         return Info(a, a.Active ? Ok("Logged in") : Fail(-2, "The account is not activated yet"));
-      }
-    }
-
-    public TRELInfoStruct REL00_GetAccount_V1(long pCompanyId)
-    {
-      lock (gate)
-      {
-        Account a = accounts.Values.FirstOrDefault(x => L(x.Company, "Id") == pCompanyId);
-        return a == null ? NoAccount("", Fail(-1, "No account for company " + pCompanyId)) : Info(a, Ok(""));
-      }
-    }
-
-    public TRELTokenStruct REL00_UpdatePasswordByToken_V1(string pEmail, string pToken, string pPassword, string pPasswordVerify)
-    {
-      lock (gate)
-      {
-        Account a = WithToken(pEmail, pToken);
-        if (a == null)
-          return Token(pEmail, null, Fail(-1, "The token is wrong or has expired"));
-        if (pPassword != pPasswordVerify || string.IsNullOrEmpty(pPassword) || pPassword.Length < 8)
-          return Token(pEmail, a, Fail(-2, "The passwords differ or are shorter than 8 characters"));
-        a.PasswordHash = Hash(pPassword);
-        a.TokenValidUntil = DateTime.Now;
-        return Token(pEmail, a, Ok("Password changed"));
-      }
-    }
-
-    public TGLBReturnStruct REL00_UpdateAccount_V1(TRELCOMPAStruct_V1 pTRELCOMPA, TRELDEPARStruct pTRELDEPAR, TRELEMPLOStruct pTRELEMPLO, TRELCONTAStructColl pTRELCONTAStructColl, string pEmail, string pPassword)
-    {
-      lock (gate)
-      {
-        Account a;
-        if (!accounts.TryGetValue(pEmail ?? "", out a) || a.PasswordHash != Hash(pPassword))
-          return Fail(-1, "E-mail address or password is wrong");
-        if (pTRELCOMPA != null)
-        {
-          pTRELCOMPA.FldId = a.Info.TRELCOMPA.FldId;
-          pTRELCOMPA.FldRELUid = a.Info.TRELCOMPA.FldRELUid;
-          a.Info.TRELCOMPA = pTRELCOMPA;
-          a.Company.SetAttributeValue("Name", pTRELCOMPA.FldName ?? "");
-        }
-        a.Info.TRELDEPAR = pTRELDEPAR ?? a.Info.TRELDEPAR;
-        a.Info.TRELEMPLO = pTRELEMPLO ?? a.Info.TRELEMPLO;
-        a.Info.TRELCONTAStructColl = pTRELCONTAStructColl ?? a.Info.TRELCONTAStructColl;
-        return Ok("Account " + pEmail + " updated");
-      }
-    }
-
-    // ---- company registration ----
-
-    public TGLBReturnStruct WIU00_RegisterWIUCompa_V0(TWIUCompaStruct pTWIUCompaStruct, bool pIsNewCustomer)
-    {
-      string relUid = pTWIUCompaStruct?.FlxTRELCOMPAStruct_V1?.FldRELUid ?? "";
-      XElement c = data.Elements("Company").FirstOrDefault(x => string.Equals(S(x, "RELUid"), relUid, StringComparison.OrdinalIgnoreCase));
-      if (c == null)
-        return Fail(-1, "Unknown relation " + relUid);
-      lock (gate)
-      {
-        if (registrations.Any(r => r.FlxWiuseRegistrationEMail == pTWIUCompaStruct.FlxWiuseRegistrationEMail && r.FlxTRELCOMPAStruct_V1.FldRELUid == relUid))
-          return Fail(-2, S(c, "Name") + " is registered for " + pTWIUCompaStruct.FlxWiuseRegistrationEMail + " already");
-        pTWIUCompaStruct.FlxTGLBReturn = Ok(pIsNewCustomer ? "new customer" : "");
-        registrations.Add(pTWIUCompaStruct);
-        return Ok(S(c, "Name") + " registered for " + pTWIUCompaStruct.FlxWiuseRegistrationEMail);
-      }
-    }
-
-    public TWIUCompaCollStruct WIU00_GetWIUCompaCollObsByEmail_V0(string pEMailAddress)
-    {
-      lock (gate)
-        return new TWIUCompaCollStruct { FlxTGLBReturn = Ok(""), FlxTWIUCompaStructColl = registrations.Where(r => string.Equals(r.FlxWiuseRegistrationEMail, pEMailAddress, StringComparison.OrdinalIgnoreCase)).ToList() };
-    }
-
-    public TGLBReturnStruct WIU00_UnregisterWIUCompa_V0(string pRELUid, string pRegistrationEmail)
-    {
-      lock (gate)
-      {
-        int n = registrations.RemoveAll(r => string.Equals(r.FlxWiuseRegistrationEMail, pRegistrationEmail, StringComparison.OrdinalIgnoreCase) && string.Equals(r.FlxTRELCOMPAStruct_V1.FldRELUid, pRELUid, StringComparison.OrdinalIgnoreCase));
-        return n == 0 ? Fail(-1, "No registration of " + pRELUid + " for " + pRegistrationEmail) : Ok("Unregistered");
       }
     }
 
@@ -735,6 +577,17 @@ namespace BackEnd
     public TRELCOMPAStruct_V1 GetCompanyOfPRPRelationUId_V1(string a) { throw NotServed("GetCompanyOfPRPRelationUId_V1"); }
     public string GetRELResouEndpointByRelationGuid(string a, string b, string c) { throw NotServed("GetRELResouEndpointByRelationGuid"); }
     public TRELCOMPAStruct GetCompanyOfPRPRelationUId(string a) { throw NotServed("GetCompanyOfPRPRelationUId"); }
+    public TGLBReturnStruct AddRetourReasonWithExtraInfo(string a, string b, string c, short d, byte[] e, byte[] f, string g) { throw NotServed("AddRetourReasonWithExtraInfo"); }
+    public TWMSRETRNStructCollExt GetRetourCollOfCustomer(string a, string b, long c, double d) { throw NotServed("GetRetourCollOfCustomer"); }
+    public TGLBReturnStruct ORD00_UpdateOrderPropertyValues_V0(string a, long b, long c, TPRPPRPVAStructColl d) { throw NotServed("ORD00_UpdateOrderPropertyValues_V0"); }
+    public TINVCustomerPricelistParamStruct INV00_GetPricelistParametersByRELUid_V0(string a, string b) { throw NotServed("INV00_GetPricelistParametersByRELUid_V0"); }
+    public TGLBReturnStruct REL00_UpdateAccount_V1(TRELCOMPAStruct_V1 a, TRELDEPARStruct b, TRELEMPLOStruct c, TRELCONTAStructColl d, string e, string f) { throw NotServed("REL00_UpdateAccount_V1"); }
+    public TRELInfoStruct REL00_GetAccount_V1(long a) { throw NotServed("REL00_GetAccount_V1"); }
+    public TRELTokenStruct REL00_SetTokenForAccount_V1(string a) { throw NotServed("REL00_SetTokenForAccount_V1"); }
+    public TRELTokenStruct REL00_UpdatePasswordByToken_V1(string a, string b, string c, string d) { throw NotServed("REL00_UpdatePasswordByToken_V1"); }
+    public TGLBReturnStruct WIU00_RegisterWIUCompa_V0(TWIUCompaStruct a, bool b) { throw NotServed("WIU00_RegisterWIUCompa_V0"); }
+    public TGLBReturnStruct WIU00_UnregisterWIUCompa_V0(string a, string b) { throw NotServed("WIU00_UnregisterWIUCompa_V0"); }
+    public TWIUCompaCollStruct WIU00_GetWIUCompaCollObsByEmail_V0(string a) { throw NotServed("WIU00_GetWIUCompaCollObsByEmail_V0"); }
 
     private static EvoException NotServed(string operation)
     {

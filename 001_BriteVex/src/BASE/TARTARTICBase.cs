@@ -4,8 +4,8 @@ using System.ComponentModel;
 namespace BriteVex.BASE
 {
     /// <summary>
-    /// Article record: id, number (name), first description and group, with change notification
-    /// for bound screens.
+    /// Article record: id, number (name) and first description, with change notification for
+    /// bound screens.
     /// </summary>
     [Serializable()]
     public class TARTARTICBase : INotifyPropertyChanged
@@ -13,7 +13,6 @@ namespace BriteVex.BASE
         private long pvfldId;
         private string pvfldName;
         private string pvfldDescription1;
-        private long pvfldGroupId;
 
         [field: NonSerialized()]
         public event PropertyChangedEventHandler PropertyChanged;
@@ -45,16 +44,6 @@ namespace BriteVex.BASE
             {
                 pvfldDescription1 = value;
                 NotifyPropertyChanged("fldDescription1");
-            }
-        }
-
-        public long fldGroupId
-        {
-            get { return pvfldGroupId; }
-            set
-            {
-                pvfldGroupId = value;
-                NotifyPropertyChanged("fldGroupId");
             }
         }
 

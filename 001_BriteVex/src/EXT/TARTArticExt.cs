@@ -36,7 +36,6 @@ namespace BriteVex.EXT
             lTARTARTICStruct.fldId = fldId;
             lTARTARTICStruct.fldName = fldName;
             lTARTARTICStruct.fldDescription1 = fldDescription1;
-            lTARTARTICStruct.fldGroupId = fldGroupId;
             return lTARTARTICStruct;
         }
 
@@ -49,7 +48,6 @@ namespace BriteVex.EXT
             lTARTARTICStruct.fldId = fldId;
             lTARTARTICStruct.fldName = fldName;
             lTARTARTICStruct.fldDescription1 = fldDescription1;
-            lTARTARTICStruct.fldGroupId = fldGroupId;
             return lTARTARTICStruct;
         }
     }

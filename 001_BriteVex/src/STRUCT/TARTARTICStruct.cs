@@ -13,8 +13,6 @@ namespace BriteVex.STRUCT
         public string fldName { get; set; }
 
         public string fldDescription1 { get; set; }
-
-        public long fldGroupId { get; set; }
     }
 
     /// <summary>
@@ -28,7 +26,5 @@ namespace BriteVex.STRUCT
         public string fldName { get; set; }
 
         public string fldDescription1 { get; set; }
-
-        public long fldGroupId { get; set; }
     }
 }
