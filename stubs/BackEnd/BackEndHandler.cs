@@ -635,11 +635,10 @@ namespace BackEnd
       return List(c, "Rights").Select(r => short.Parse(r, Inv)).Concat(Enumerable.Repeat((short)0, 8)).Take(8).ToList();
     }
 
-    /// <summary>An article by name, ignoring case and separators; failing that, ignoring zeros too ("ME-A123" is "ME-A0123").</summary>
+    /// <summary>An article by name, ignoring case and separators.</summary>
     private XElement Article(string name)
     {
-      return data.Elements("Article").FirstOrDefault(a => Key(S(a, "Name")) == Key(name))
-        ?? data.Elements("Article").FirstOrDefault(a => Key(S(a, "Name")).Replace("0", "") == Key(name).Replace("0", ""));
+      return data.Elements("Article").FirstOrDefault(a => Key(S(a, "Name")) == Key(name));
     }
 
     private TARTTRANSStructColl Trans(Func<XElement, bool> which)

@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Net.Sockets
 Imports System.Threading
 Imports Xunit
 
@@ -11,10 +10,7 @@ Public Class WebServerTests
 
     <Fact>
     Public Sub AnswersWithResponderTextAndRaisesDataReady()
-        Dim lTcpListener As New TcpListener(IPAddress.Loopback, 0)
-        lTcpListener.Start()
-        Dim lPort As Integer = CType(lTcpListener.LocalEndpoint, IPEndPoint).Port
-        lTcpListener.Stop()
+        Dim lPort As Integer = BackEnd.BackEndServer.FreePort()
 
         Dim lDataReady As New ManualResetEventSlim(False)
         Dim lWebServer As New LyBAS01W.WebServer(Function(pRequest As HttpListenerRequest) "answer to " & pRequest.Url.AbsolutePath, $"http://127.0.0.1:{lPort}/")
