@@ -211,18 +211,20 @@ Partial Public Class PBLMainExt
             If lReturnCode = 0 Then
                 lPosition = "4.0"
                 lTPricelistInfoUIType.flxTINVPricelistDownloaded = lTPricelistInfoUIType.flxTINVPricelistServer
-                ' Only a brand already recorded for the same endpoint is replaced and saved. The
-                ' first download of a brand is not added to the list. These comparisons are
-                ' case-insensitive under Option Compare Text.
+                ' A brand already recorded for the same endpoint is replaced, the first download of a
+                ' brand is added, and the list is saved. These comparisons are case-insensitive
+                ' under Option Compare Text.
                 Dim lTINVPricelistType As TINVPricelistType = TINVPricelistCollObsDownloaded.FirstOrDefault(Function(p) p.flxEndpoint = lTPricelistInfoUIType.flxTINVPricelistServer.flxEndpoint AndAlso p.flxBrand = lTPricelistInfoUIType.flxTINVPricelistServer.flxBrand)
                 If lTINVPricelistType IsNot Nothing Then
                     lPosition = "4.1"
                     Dim lIndex As Integer = TINVPricelistCollObsDownloaded.IndexOf(lTINVPricelistType)
                     TINVPricelistCollObsDownloaded.Item(lIndex) = lTPricelistInfoUIType.flxTINVPricelistServer
-                    lReturnCode = WriteTINVPRLSTDownloaded()
-                    If lReturnCode = 0 Then
-                        lPosition = "4.2"
-                    End If
+                Else
+                    TINVPricelistCollObsDownloaded.Add(lTPricelistInfoUIType.flxTINVPricelistServer)
+                End If
+                lReturnCode = WriteTINVPRLSTDownloaded()
+                If lReturnCode = 0 Then
+                    lPosition = "4.2"
                 End If
             End If
         Catch ex As Exception

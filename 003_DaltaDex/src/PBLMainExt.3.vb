@@ -23,8 +23,8 @@ Partial Public Class PBLMainExt
 
 #Region "Fields"
     Private pvSearchArticleCode As String = String.Empty
-    Public Thrift03HttpClientUri As String = "https://gateway-nld-1.thriftly.io/YOUR_ENDPOINT_ID/"
-    Public Thrift03HttpClientUriDownloadServer As String = "https://gateway-nld-1.thriftly.io/YOUR_DOWNLOAD_ENDPOINT_ID/"
+    Public Thrift03HttpClientUri As String = System.Configuration.ConfigurationManager.AppSettings("Thrift03HttpClientUri")
+    Public Thrift03HttpClientUriDownloadServer As String = System.Configuration.ConfigurationManager.AppSettings("Thrift03HttpClientUriDownloadServer")
 #End Region
 
 #Region "Properties"

@@ -873,8 +873,8 @@ Partial Public Class PBLMainExt
     End Function
 
     ''' <summary>
-    ''' Loads the brands if they are not loaded yet, then selects the brand with short code YUAS and
-    ''' sets the search article code to pPartNumber.
+    ''' Loads the brands if they are not loaded yet, then selects the brand with short code YUAS,
+    ''' sets the search article code to pPartNumber and adds that article to the cart.
     ''' </summary>
     Public Function AddYuasaArticleToShoppingCart(pPartNumber As String) As Short
 
@@ -909,6 +909,7 @@ Partial Public Class PBLMainExt
                          If SearchTBrand Is Nothing Then
                              Return
                          End If
+                         lResult = AddArticleBySearchedArticleNumber()
 
                      End Sub)
 

@@ -103,12 +103,30 @@ Partial Public Class WINMain
     Private Sub RadButtonFindArticlesByCarOfShoppingCart_Click(sender As Object, e As RoutedEventArgs) Handles RadButtonFindArticlesByCarOfShoppingCart.Click
         Dim lTShoppingCart = TryCast(ListBoxShoppingCarts.SelectedItem, TShoppingCartType)
         If lTShoppingCart IsNot Nothing Then
+            ' The search screen is opened first: activating the cart there fills the search with
+            ' its car.
+            pvPBLMainExt.OpenModus(TContentModusEnum.Search)
             pvPBLMainExt.FindArticlesByCarOfShoppingCart(lTShoppingCart)
         End If
     End Sub
 #End Region
 
 #Region "Search and add articles (D6, D13)"
+    ''' <summary>
+    ''' The brand lists of the search and order overview screens are loaded when first opened.
+    ''' </summary>
+    Private Sub ComboBoxBrand_DropDownOpened(sender As Object, e As EventArgs) Handles RadComboBoxBrand.DropDownOpened, ComboBoxOrderFilterBrand.DropDownOpened
+        If pvPBLMainExt.TBrandCollobs Is Nothing Then
+            pvPBLMainExt.GetAllBrands()
+        End If
+    End Sub
+
+    Private Sub RadComboBoxInformexBrand_DropDownOpened(sender As Object, e As EventArgs) Handles RadComboBoxInformexBrand.DropDownOpened
+        If pvPBLMainExt.TInformexBrandCollObs Is Nothing OrElse pvPBLMainExt.TInformexBrandCollObs.Count = 0 Then
+            pvPBLMainExt.GetInformexBrandsAndModels()
+        End If
+    End Sub
+
     Private Sub RadButtonAddArticleBySearchedArticleNumber_Click(sender As Object, e As RoutedEventArgs) Handles RadButtonAddArticleBySearchedArticleNumber.Click
         pvPBLMainExt.AddArticleBySearchedArticleNumber()
     End Sub

@@ -3,14 +3,16 @@ Imports System.Text
 Imports System.Threading
 
 ''' <summary>
-''' A small HTTP server on one prefix (for example "http://localhost:50123/"). Every request is
-''' answered with the text the responder returns for it, as UTF-8; DataReady is raised after each
-''' answer has been sent.
+''' A small HTTP server on one prefix (for example "http://localhost:50123/"), the return address
+''' given to a web page. A request for that address is answered with the text the responder returns
+''' for it, as UTF-8, and DataReady is raised after the answer has been sent; any other path (such
+''' as the browser's /favicon.ico) gets a 404.
 ''' </summary>
 Public Class WebServer
 
     Private ReadOnly pvHttpListener As New HttpListener()
     Private ReadOnly pvResponder As Func(Of HttpListenerRequest, String)
+    Private ReadOnly pvPath As String
 
     ''' <summary>
     ''' Raised on a pool thread once a request has been answered.
@@ -20,6 +22,7 @@ Public Class WebServer
     Public Sub New(pResponder As Func(Of HttpListenerRequest, String), pPrefix As String)
         pvResponder = pResponder
         pvHttpListener.Prefixes.Add(pPrefix)
+        pvPath = New Uri(pPrefix).AbsolutePath
     End Sub
 
     ''' <summary>
@@ -46,19 +49,24 @@ Public Class WebServer
 
     ''' <summary>
     ''' Answers one request with the responder's text. A responder that throws gives a 500, and a
-    ''' request that could not be answered raises no DataReady.
+    ''' request for another path or that could not be answered raises no DataReady.
     ''' </summary>
     Private Sub Answer(pState As Object)
         Dim lHttpListenerContext As HttpListenerContext = DirectCast(pState, HttpListenerContext)
         Dim lBuffer As Byte() = Nothing
+        Dim lStatusCode As Integer = 500
         Try
-            lBuffer = Encoding.UTF8.GetBytes(If(pvResponder(lHttpListenerContext.Request), String.Empty))
+            If lHttpListenerContext.Request.Url.AbsolutePath = pvPath Then
+                lBuffer = Encoding.UTF8.GetBytes(If(pvResponder(lHttpListenerContext.Request), String.Empty))
+            Else
+                lStatusCode = 404
+            End If
         Catch ex As Exception
             lBuffer = Nothing
         End Try
         Try
             If lBuffer Is Nothing Then
-                lHttpListenerContext.Response.StatusCode = 500
+                lHttpListenerContext.Response.StatusCode = lStatusCode
             Else
                 lHttpListenerContext.Response.ContentType = "text/html; charset=utf-8"
                 lHttpListenerContext.Response.ContentLength64 = lBuffer.Length
