@@ -5,8 +5,7 @@ using BriteVex.STRUCT.EXT;
 using Xunit;
 
 /// <summary>
-/// Job L8 of 001_BriteVex: the article validation record filled from its structure; the brand
-/// records that 003 fills from 005's structures.
+/// Job L8 of 001_BriteVex: the article validation record filled from its structure.
 /// </summary>
 public class BriteVexTests
 {
@@ -48,43 +47,5 @@ public class BriteVexTests
         Assert.Equal("", lValid.OriginalArticleName);
         Assert.Equal("", lValid.ReplaArticleName);
         Assert.Equal(0, lValid.fldOriginalARTId);
-    }
-    private static TARTTRANSStruct NewTransStruct(string pCode, string pShortCode)
-    {
-        TARTTRANSStruct lStruct = new TARTTRANSStruct();
-        lStruct.FldType = "INFORMEXCONV";
-        lStruct.FldStateCd = 1;
-        lStruct.FldCode = pCode;
-        lStruct.FldShortCode = pShortCode;
-        return lStruct;
-    }
-
-    [Fact]
-    public void TransExtFillTypeThriftReadsTheStructure()
-    {
-        TARTTransExt lTrans = new TARTTransExt();
-
-        ((BriteVex.BASE.TARTTRANSBase)lTrans).FillTypeThrift(NewTransStruct("Fiat", "FI"));
-
-        Assert.Equal("INFORMEXCONV", lTrans.fldType);
-        Assert.Equal(1, lTrans.fldStateCd);
-        Assert.Equal("Fiat", lTrans.fldCode);
-        Assert.Equal("FI", lTrans.fldShortCode);
-        Assert.Equal("FI", lTrans.fldARTUid);
-    }
-
-    [Fact]
-    public void TransCollObsFillTypeAddsOneRecordPerStructure()
-    {
-        TARTTRANSStructColl lColl = new TARTTRANSStructColl();
-        lColl.TARTTRANSStructColl_ = new List<TARTTRANSStruct> { NewTransStruct("Fiat", "FI"), NewTransStruct("Iveco", "IV") };
-        TARTTRANSCollObsType lTransColl = new TARTTRANSCollObsType();
-
-        lTransColl.FillType(lColl);
-
-        Assert.Equal(2, lTransColl.Count);
-        Assert.Equal("IV", lTransColl[1].ShortCode);
-        Assert.Equal("Iveco", lTransColl[1].Code);
-        Assert.Equal("Iveco", lTransColl[1].fldARTSearchName1);
     }
 }

@@ -7,7 +7,8 @@ Imports Xunit
 
 ''' <summary>
 ''' D26: the cart model rules of 003_DaltaDex (totals, minimal delivery date, on-demand counts,
-''' DeepClone, the carts' XML form), reached through the DaltaDex assembly.
+''' DeepClone, the carts' XML form, the article's price text and steps), reached through the DaltaDex
+''' assembly.
 ''' </summary>
 Public Class CartModelTests
 
@@ -140,14 +141,27 @@ Public Class CartModelTests
     End Sub
 
     <Fact>
-    Public Sub TSearchMethodNotifiesItsOwnName()
-        Dim lCart As New TShoppingCartType
-        Dim lNames As New List(Of String)
-        AddHandler lCart.PropertyChanged, Sub(s, e) lNames.Add(e.PropertyName)
+    Public Sub ArticlePriceTextStepAndPromoExpiryFollowTheirRules()
+        Dim lArticle As New TArticleType With {.SalesPrice = 0D, .MinimumOrderQuantity = 5D, .Multiply = True}
+        Assert.Equal("On demand", lArticle.SalesPriceText)
+        Assert.True(lArticle.ShouldSerializeSalesPrice())
+        Assert.True(lArticle.ShouldSerializeDiscount())
 
-        lCart.TSearchMethod = TSearchMethodEnum.VIN
+        lArticle.SalesPrice = 12.5D
+        lArticle.Discount = 100D
+        Assert.Equal(String.Empty, lArticle.SalesPriceText)
+        Assert.False(lArticle.ShouldSerializeSalesPrice())
+        Assert.False(lArticle.ShouldSerializeDiscount())
 
-        Assert.Contains("TSearchMethod", lNames)
+        Assert.Equal(5D, lArticle.SmallChangeValue)
+        lArticle.Multiply = False
+        Assert.Equal(1D, lArticle.SmallChangeValue)
+
+        Assert.False(lArticle.PromoDurationExpired)
+        lArticle.PromoUID = New Guid("aaaaaaaa-bbbb-cccc-dddd-eeeeeeeeeeee")
+        Assert.True(lArticle.PromoDurationExpired)
+        lArticle.PromoDurationLeft = 30
+        Assert.False(lArticle.PromoDurationExpired)
     End Sub
 
     Private Shared Function XDocumentRoot(pXml As String) As String

@@ -9,17 +9,18 @@ Imports Xunit
 Public Class LicenseFunctionsTests
 
     Private Const MacAddress As String = "00-1A-2B-3C-4D-5E"
-    Private Const RelationUID As String = "{0F1E2D3C-4B5A-6978-8796-A5B4C3D2E1F0}"
+    Private Const RelationUID As String = "{A4C81F02-6B3D-4E97-B5D0-C8F1273E96AB}"
 
+    ' Each MAC byte mod 32 indexes the UID's hex digits: 00->0:A, 1A->26:3, 2B->11:D, 3C->28:9, 4D->13:E, 5E->30:A.
     <Fact>
-    Public Sub GeneratedRequestCodeIsValid()
+    Public Sub RequestCodeTakesTheUIDDigitsTheMacBytesPick()
         Dim lLicenseFunctions As New LicenseFunctions
         Dim lCode As String = Nothing
 
         lLicenseFunctions.GenerateRequestCode(MacAddress, RelationUID, lCode)
 
-        Assert.Equal(6, lCode.Length)
-        Assert.True(lLicenseFunctions.RequestCodeValid(MacAddress, RelationUID, lCode))
+        Assert.Equal("A3D9EA", lCode)
+        Assert.True(lLicenseFunctions.RequestCodeValid(MacAddress, RelationUID, "A3D9EA"))
     End Sub
 
     <Fact>

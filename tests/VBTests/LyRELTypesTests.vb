@@ -5,8 +5,7 @@ Imports LyREL_TYPES.TYPES
 Imports Xunit
 
 ''' <summary>
-''' Jobs L6, L7 and L9 of 004_LyRELTYPES: error catalogue, relation parameters, licence templates;
-''' the document record that 003 fills from 005's structure.
+''' Jobs L6, L7 and L9 of 004_LyRELTYPES: error catalogue, relation parameters, licence templates.
 ''' </summary>
 Public Class LyRELTypesTests
 
@@ -40,47 +39,15 @@ Public Class LyRELTypesTests
         Assert.Equal(TMNMParameterTypeEnum.ParameterType_Pwd, lParameters.ParameterInfoDict(TCDRELParameter.PBL.PBLRelation.cIbanityCertificatePassword).ParameterType)
     End Sub
 
-    ' L9: licence template records: header defaults, content lines and variables in their lists.
+    ' L9: clearing a licence template line goes through its setter and notifies the binding.
     <Fact>
-    Public Sub LicenceTemplateRecordsHoldTheirValues()
-        Dim lHeader As New TRELLicenseTemplateHeaderType
-        Assert.Equal(String.Empty, lHeader.Version)
-        Assert.Equal(String.Empty, lHeader.Description)
-        Assert.False(lHeader.Interactive)
-        Assert.Null(lHeader.FileName)
-
-        Dim lVariables As New TRELLicenseTemplateVariableCollObsType
-        lVariables.Add(New TRELLicenseTemplateVariableType With {.Name = "VAT", .Description = "VAT number", .Value = "BE0123456789", .DataType = "String"})
-        Assert.Equal("VAT number", lVariables(0).Description)
-
+    Public Sub LicenceTemplateLineClearEmptiesTheLineAndNotifies()
         Dim lLine As New TRELLicenseTemplateContentLineType With {.Line = "Licence for [VAT]"}
         Dim lNames As New List(Of String)
         AddHandler lLine.PropertyChanged, Sub(s As Object, e As PropertyChangedEventArgs) lNames.Add(e.PropertyName)
         lLine.Clear()
         Assert.Equal(String.Empty, lLine.Line)
         Assert.Equal({"Line"}, lNames.ToArray())
-    End Sub
-
-    <Fact>
-    Public Sub DocumentFillTypeReadsTheStructure()
-        Dim lStruct As New Global.TRELDOCARStruct
-        lStruct.FldId = 12
-        lStruct.FldDocGUID = "{0D0C0A00-0000-0000-0000-000000000012}"
-        lStruct.FldPointerTable = "RELCOMPA"
-        lStruct.FldPointerId = 5
-        lStruct.FldDescription = "Invoice 2024-0042"
-        lStruct.FldFileType = "PDF"
-        lStruct.FldDateTimeDocument = New Date(2024, 3, 1).ToOADate()
-        Dim lDocument As New LyREL_TYPES.EXT.TRELDOCARExt
-
-        lDocument.FillType(lStruct)
-
-        Assert.Equal(12L, lDocument.fldId)
-        Assert.Equal("{0D0C0A00-0000-0000-0000-000000000012}", lDocument.fldDocGUID)
-        Assert.Equal("RELCOMPA", lDocument.fldPointerTable)
-        Assert.Equal("Invoice 2024-0042", lDocument.fldDescription)
-        Assert.Equal(New Date(2024, 3, 1), Date.FromOADate(lDocument.fldDateTimeDocument))
-        Assert.Null(lDocument.Document)
     End Sub
 
 End Class

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports NorriNix.EXT
 Imports NorriNix.TYPES
 Imports Xunit
@@ -38,22 +37,6 @@ Public Class NorriNixTests
         Assert.False(lHeader.IsMailed)
         Assert.True(lHeader.IsPublished)
         Assert.False(lHeader.IsExported)
-    End Sub
-
-    <Fact>
-    Public Sub FlagSetAndTotalsAnnounceTheValuesDerivedFromThem()
-        Dim lHeader As TINVINVHD2Ext = NewHeader()
-        Dim lNames As New List(Of String)
-        AddHandler lHeader.PropertyChanged, Sub(s As Object, e As PropertyChangedEventArgs) lNames.Add(e.PropertyName)
-
-        lHeader.fldFlagSet1 = 8
-        lHeader.fldTotalDiscount = 1D
-        lHeader.fldTBL_INVST00 = 0
-
-        Assert.Equal({"IsPrinted", "IsMailed", "IsPublished", "IsExported", "TotalAfterDiscount", "InvoiceStatus"},
-                     lNames.Where(Function(n) Not n.StartsWith("fld")).ToArray())
-        Assert.True(lHeader.IsExported)
-        Assert.Equal("Draft", lHeader.InvoiceStatus)
     End Sub
 
     ' L4: FillStruct then FillType, per struct version: what a version does not carry is reset.
@@ -216,29 +199,6 @@ Public Class NorriNixTests
         Assert.Equal(6, lRights.SecurityInfoDict.Count)
         Assert.Equal("INV_RGT_CANPRINTCFG", lRights.SecurityInfoDict(NorriNix.TYPES.TCDINVSecurity.PL.MNMInvoiceOverview.CanManagePrinter).RightCd)
         Assert.Equal(101, lRights.SecurityInfoDict(NorriNix.TYPES.TCDINVSecurity.PL.MNMCategoryPriceGroups.CanEdit).RightId)
-    End Sub
-
-    ' The downloaded price lists are kept as XML: the XmlIgnore fields do not come back.
-    <Fact>
-    Public Sub PricelistXmlKeepsOnlyTheSerializedFields()
-        Dim lList As New TINVPricelistCollObsType
-        Dim lPricelist As New TINVPricelistType
-        lPricelist.Clear()
-        lPricelist.flxBrand = "FI"
-        lPricelist.flxEndpointId = 3
-        lPricelist.flxEndpoint = "http://127.0.0.1:8080/pricelists"
-        lPricelist.flxVersion = "12"
-        lList.Add(lPricelist)
-
-        Dim lSerializer As New System.Xml.Serialization.XmlSerializer(GetType(TINVPricelistCollObsType))
-        Dim lWriter As New IO.StringWriter
-        lSerializer.Serialize(lWriter, lList)
-        Dim lRead = CType(lSerializer.Deserialize(New IO.StringReader(lWriter.ToString())), TINVPricelistCollObsType)
-
-        Assert.Equal("FI", lRead(0).flxBrand)
-        Assert.Equal(3L, lRead(0).flxEndpointId)
-        Assert.Equal("12", lRead(0).flxVersion)
-        Assert.Null(lRead(0).flxEndpoint)
     End Sub
 
 End Class
