@@ -18,8 +18,8 @@ Public Class GlobalConstants
     ''' </summary>
     Public Enum PBL00_EIFStockCallState
         EIFStockCallStateRequesting = 0
-        EIFStockCallStateFinished = 1
-        EIFStockCallStateRequestError = 2
+        EIFStockCallStateFinished = 2
+        EIFStockCallStateRequestError = 9
     End Enum
 
 End Class

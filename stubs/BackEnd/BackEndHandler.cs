@@ -1,22 +1,20 @@
 // Stand-in for the back-end server that BTRF03ServiceSL.Client talks to (the maker's server is not in
 // the project): the service logic behind BTRF03ServiceSL.Iface. It keeps what it is sent in memory
-// (orders, their property values, reservations, accounts, VIN searches, stock requests, licence
-// requests, reported versions) and answers from that and from the data file
-// beside it (backend-data.xml). Operations that nothing in the project calls raise an EvoException
-// saying that the stand-in does not serve them.
+// (orders, their property values, reservations, VIN searches, stock requests, reported versions)
+// and answers from that and from the data file beside it (backend-data.xml). The addresses it
+// hands out are below the stand-in's own HTTP and FTP addresses. Operations that nothing in the
+// project calls raise an EvoException saying that the stand-in does not serve them.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
 using System.IO;
 using System.Linq;
-using System.Security.Cryptography;
-using System.Text;
 using System.Xml.Linq;
 using ServiceInterface.GlobalStructs;
 
 namespace BackEnd
 {
-  public class BackEndHandler : BTRF03ServiceSL.Iface
+  public partial class BackEndHandler : BTRF03ServiceSL.Iface
   {
     /// <summary>Property id of the promo UID the client puts on a promo order line.</summary>
     private const long PromoUidPropertyId = 300102;
@@ -28,21 +26,24 @@ namespace BackEnd
     private readonly object gate = new object();
     private readonly List<Order> orders = new List<Order>();
     private readonly Dictionary<string, Reservation> reservations = new Dictionary<string, Reservation>(StringComparer.OrdinalIgnoreCase);
-    private readonly Dictionary<string, Account> accounts = new Dictionary<string, Account>(StringComparer.OrdinalIgnoreCase);
-    private readonly Dictionary<string, List<string>> stockRequests = new Dictionary<string, List<string>>(StringComparer.OrdinalIgnoreCase);
+    private readonly Dictionary<Guid, List<string>> stockRequests = new Dictionary<Guid, List<string>>();
+    private readonly Uri baseUri, ftpUri;
+    private readonly string orderImagesFolder;
     private long nextOrderId = 100001;
 
-    public BackEndHandler(XElement data)
+    /// <summary>A handler answering from data, handing out addresses below baseUri (HTTP) and ftpUri (the FTP server over orderImagesFolder).</summary>
+    public BackEndHandler(XElement data, Uri baseUri, Uri ftpUri, string orderImagesFolder)
     {
       this.data = data;
+      this.baseUri = baseUri;
+      this.ftpUri = ftpUri;
+      this.orderImagesFolder = orderImagesFolder;
     }
 
     /// <summary>Versions the clients reported, by RELUid.</summary>
     private readonly Dictionary<string, string> Versions = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
     /// <summary>VIN searches registered: RELUid, VIN, platform.</summary>
     private readonly List<string> VinSearches = new List<string>();
-    /// <summary>Licence requests registered (no licence is made here).</summary>
-    private readonly List<string> LicenceRequests = new List<string>();
 
     /// <summary>Reads the data file at path, or the one built into this assembly when path is null.</summary>
     public static XElement LoadData(string path)
@@ -67,15 +68,6 @@ namespace BackEnd
       public string Uid, RELUid, ArticleName;
       public short Quantity;
       public DateTime Until;
-    }
-
-    private sealed class Account
-    {
-      public string Email, PasswordHash, Token;
-      public DateTime TokenValidUntil;
-      public bool Active;
-      public XElement Company;
-      public TRELInfoStruct Info;
     }
 
     // ---- relations and rights ----
@@ -132,13 +124,13 @@ namespace BackEnd
     public TARTTRANSStructColl GetWiuseBrandCollByRELPointer(string pRequestSource, string pRELUid)
     {
       string[] brands = List(CompanyOf(pRELUid), "Brands");
-      return Trans(t => S(t, "Type") == "BRAND" && brands.Contains(S(t, "Code"), StringComparer.OrdinalIgnoreCase));
+      return Trans(t => S(t, "Type") == "BRAND" && brands.Contains(S(t, "ShortCode"), StringComparer.OrdinalIgnoreCase));
     }
 
     public TImageStruct GetImageFromUri(string pRequestSource, string pUri)
     {
       CompanyOf(pRequestSource);
-      XElement img = data.Elements("Image").FirstOrDefault(i => string.Equals(S(i, "Uri"), pUri, StringComparison.OrdinalIgnoreCase));
+      XElement img = data.Elements("Image").FirstOrDefault(i => string.Equals(Address(S(i, "Uri")), pUri, StringComparison.OrdinalIgnoreCase));
       return img == null
         ? new TImageStruct { TGLBReturnStruct = Fail(-1, "No image at " + pUri), Image = new byte[0] }
         : new TImageStruct { TGLBReturnStruct = Ok(""), Image = Convert.FromBase64String(img.Value.Trim()) };
@@ -171,7 +163,17 @@ namespace BackEnd
         return new TINVArticlePriceInfoCollStruct_V2 { FlxAlternativesRequestUid = "", FlxTGLBReturn = Fail(-1, "Prices are kept in " + S(c, "Currency") + ", not in " + pCurrency), FlxTINVArticlePriceInfoStructColl = new List<TINVArticlePriceInfoStruct_V2>() };
       var reply = new TINVArticlePriceInfoCollStruct_V2 { FlxAlternativesRequestUid = Guid.NewGuid().ToString("B"), FlxTGLBReturn = Ok(""), FlxTINVArticlePriceInfoStructColl = new List<TINVArticlePriceInfoStruct_V2>() };
       foreach (TINVArticlePriceInfoStruct_V2 asked in pTINVArticlePriceInfoCollStruct_V2.FlxTINVArticlePriceInfoStructColl ?? new List<TINVArticlePriceInfoStruct_V2>())
-        reply.FlxTINVArticlePriceInfoStructColl.Add(PriceOf(asked.FlxArticleName, c, pSearchForAlternatives));
+      {
+        // Each line and each alternative the client lists goes back with the promo code it was sent (the
+        // client matches the answer by it); a search adds the article's alternatives the client lacks.
+        TINVArticlePriceInfoStruct_V2 p = PriceOf(asked.FlxArticleName, asked.FlxPromoCode, c);
+        List<TINVArticlePriceInfoCollItemStruct_V2> listed = asked.FlxTINVArticlePriceInfoAlternativesStructColl ?? new List<TINVArticlePriceInfoCollItemStruct_V2>();
+        IEnumerable<TINVArticlePriceInfoStruct_V2> alternatives = listed.Select(q => PriceOf(q.FlxArticleName, q.FlxPromoCode, c));
+        if (pSearchForAlternatives)
+          alternatives = alternatives.Concat(List(Article(asked.FlxArticleName), "Alternatives").Where(n => !listed.Any(q => Key(q.FlxArticleName) == Key(n))).Select(n => PriceOf(n, "", c)));
+        p.FlxTINVArticlePriceInfoAlternativesStructColl = alternatives.Where(q => q.FlxIsCalculated).Select(Alternative).ToList();
+        reply.FlxTINVArticlePriceInfoStructColl.Add(p);
+      }
       return reply;
     }
 
@@ -188,7 +190,7 @@ namespace BackEnd
       return new TWMSStockInformationStruct_V2
       {
         ArticleName = S(a, "Name"), LocalStock = local, CentralStock = central, CheckedWithSupplier = false,
-        EstimatedDeliveryTime = local + central > 0 ? S(a, "DeliveryTime") : "On request", TGLBReturn = Ok("")
+        EstimatedDeliveryTime = local + central > 0 ? S(a, "DeliveryTime") : "", TGLBReturn = Ok("")
       };
     }
 
@@ -197,18 +199,19 @@ namespace BackEnd
       CompanyOf(pRELUid);
       if (pArticleNameArray == null || pArticleNameArray.Count == 0)
         return Fail(-1, "No articles to request");
-      string uid = Guid.NewGuid().ToString("B");
+      Guid uid = Guid.NewGuid();
       lock (gate)
         stockRequests[uid] = pArticleNameArray.ToList();
-      return Ok(uid);
+      return Ok(uid.ToString("B"));
     }
 
     public TEIFStockResultStruct EIF00_GetStockResultByRequestUid_V0(string pRELUid, string pRequestUid, bool pSummarize)
     {
       CompanyOf(pRELUid);
-      List<string> names;
+      List<string> names = null;
+      Guid uid;
       lock (gate)
-        if (!stockRequests.TryGetValue(pRequestUid ?? "", out names))
+        if (!Guid.TryParse(pRequestUid, out uid) || !stockRequests.TryGetValue(uid, out names))
           return new TEIFStockResultStruct { TGLBReturnStruct = Fail(-1, "Unknown stock request " + pRequestUid), TEIFStockIdentifierStructColl = new List<TEIFStockIdentifierStruct>() };
       return new TEIFStockResultStruct
       {
@@ -216,10 +219,10 @@ namespace BackEnd
         TEIFStockIdentifierStructColl = names.Select(n =>
         {
           XElement a = Article(n);
-          // 1: finished, with the supplier's (central) stock; 2: the supplier does not know the article.
+          // 2: finished, with the supplier's (central) stock; 9: request error, the supplier does not know the article.
           return new TEIFStockIdentifierStruct
           {
-            TStockRequestIdentifier = n, TEIFStockCallState = a == null ? 2 : 1,
+            TStockRequestIdentifier = n, TEIFStockCallState = a == null ? 9 : 2,
             TEIFStockInfoStructColl = a == null ? new List<TEIFStockInfoStruct>() : new List<TEIFStockInfoStruct> { new TEIFStockInfoStruct { QuantityInStock = D(a, "CentralStock") } }
           };
         }).ToList()
@@ -247,12 +250,12 @@ namespace BackEnd
         short granted = (short)Math.Min(Math.Max((int)pReservedQuantity, 0), (int)free);
         reply.UID = uid;
         reply.ArticleName = S(a, "Name");
-        reply.PromoMaxQuantity = free;
+        reply.PromoMaxQuantity = free - granted;
         reply.PromoPrice = D(a, "PromoPrice");
         reply.ReservedQuantity = granted;
-        reply.ReservedDurationLeft = granted > 0 ? (int)D(a, "PromoMinutes") : 0;
+        reply.ReservedDurationLeft = granted > 0 ? (int)D(a, "PromoSeconds") : 0;
         if (granted > 0)
-          reservations[uid] = new Reservation { Uid = uid, RELUid = S(c, "RELUid"), ArticleName = S(a, "Name"), Quantity = granted, Until = DateTime.Now.AddMinutes(D(a, "PromoMinutes")) };
+          reservations[uid] = new Reservation { Uid = uid, RELUid = S(c, "RELUid"), ArticleName = S(a, "Name"), Quantity = granted, Until = DateTime.Now.AddSeconds(D(a, "PromoSeconds")) };
         else
         {
           reservations.Remove(uid);
@@ -412,7 +415,7 @@ namespace BackEnd
       XElement d = data.Elements("Document").FirstOrDefault(x => string.Equals(S(x, "DocGUID"), pDocGUID, StringComparison.OrdinalIgnoreCase) && L(x, "CompanyId") == L(c, "Id"));
       if (d == null)
         throw new EvoException("No document " + pDocGUID + " for " + S(c, "Name"));
-      return new TRELDOCARStructExt { TRELDOCARStruct = Doc(d), Document = Encoding.UTF8.GetBytes(d.Value) };
+      return new TRELDOCARStructExt { TRELDOCARStruct = Doc(d), Document = Pdf(d.Value.Trim().Split('\n').Select(l => l.Trim())) };
     }
 
     // ---- price lists ----
@@ -425,77 +428,13 @@ namespace BackEnd
       return new TINVPricelistEndpointCollStruct
       {
         FlxTGLBReturn = Ok(""),
-        FlxTINVPricelistEndpointStructColl = c.Elements("PricelistEndpoint").Select(e => new TINVPricelistEndpointStruct { FlxEndpointId = L(e, "Id"), FlxEndpoint = S(e, "Endpoint"), FlxBrandCollObs = List(e, "Brands").ToList() }).ToList()
+        FlxTINVPricelistEndpointStructColl = c.Elements("PricelistEndpoint").Select(e => new TINVPricelistEndpointStruct { FlxEndpointId = L(e, "Id"), FlxEndpoint = Address(S(e, "Endpoint")), FlxBrandCollObs = List(e, "Brands").ToList() }).ToList()
       };
     }
 
     public TGLBReturnStruct WIU00_GetEndpointForDownloads_V0(string pRequestSource)
     {
-      return Ok(S(data, "DownloadEndpoint") + S(CompanyOf(pRequestSource), "Id") + "/");
-    }
-
-    // ---- accounts and log-in ----
-
-    public TRELInfoStruct REL00_CreateAccount_V1(TRELCOMPAStruct_V1 pTRELCOMPA, TRELDEPARStruct pTRELDEPAR, TRELEMPLOStruct pTRELEMPLO, TRELCONTAStructColl pTRELCONTAStructColl, string pEmail, string pPassword)
-    {
-      lock (gate)
-      {
-        if (string.IsNullOrWhiteSpace(pEmail) || !pEmail.Contains("@"))
-          return NoAccount(pEmail ?? "", Fail(-1, "Not an e-mail address: " + pEmail));
-        if (accounts.ContainsKey(pEmail))
-          return NoAccount(pEmail, Fail(-2, "An account exists for " + pEmail));
-        if (string.IsNullOrEmpty(pPassword) || pPassword.Length < 8)
-          return NoAccount(pEmail, Fail(-3, "The password needs at least 8 characters"));
-        long id = data.Elements("Company").Max(x => L(x, "Id")) + 1;
-        pTRELCOMPA = pTRELCOMPA ?? new TRELCOMPAStruct_V1();
-        pTRELCOMPA.FldId = id;
-        pTRELCOMPA.FldRELUid = Guid.NewGuid().ToString("B").ToUpperInvariant();
-        var company = new XElement("Company", new XAttribute("Id", id), new XAttribute("RELUid", pTRELCOMPA.FldRELUid), new XAttribute("Name", pTRELCOMPA.FldName ?? ""),
-          new XAttribute("LanguageCd", pTRELCOMPA.FldLanguageCd ?? ""), new XAttribute("CountryIsoCd", pTRELCOMPA.FldCountryIsoCd ?? ""),
-          new XAttribute("VatCountryCd", pTRELCOMPA.FldVatCountryCd ?? ""), new XAttribute("VatNr", pTRELCOMPA.FldVatNr ?? ""),
-          new XAttribute("Currency", "EUR"), new XAttribute("SalesCategoryId", 0), new XAttribute("Rights", "0,0,0,0,0,0,0,0"), new XAttribute("Active", "false"));
-        data.Add(company);
-        var account = new Account
-        {
-          Email = pEmail, PasswordHash = Hash(pPassword), Company = company, Token = NewToken(), TokenValidUntil = DateTime.Now.AddDays(1),
-          Info = new TRELInfoStruct { EmailAddress = pEmail, TRELCOMPA = pTRELCOMPA, TRELDEPAR = pTRELDEPAR, TRELEMPLO = pTRELEMPLO, TRELCONTAStructColl = pTRELCONTAStructColl }
-        };
-        accounts[pEmail] = account;
-        return Info(account, Ok("Account created for " + pEmail + "; activate it with the token sent"));
-      }
-    }
-
-    public TRELTokenStruct REL00_GetTokenForAccount_V1(string pEmail)
-    {
-      lock (gate)
-      {
-        Account a;
-        return accounts.TryGetValue(pEmail ?? "", out a) ? Token(pEmail, a, Ok("")) : Token(pEmail, null, Fail(-1, "No account for " + pEmail));
-      }
-    }
-
-    public TGLBReturnStruct REL00_ActivateAccount_V1(string pEmail, string pToken)
-    {
-      lock (gate)
-      {
-        Account a = WithToken(pEmail, pToken);
-        if (a == null)
-          return Fail(-1, "The token is wrong or has expired");
-        a.Active = true;
-        a.Company.SetAttributeValue("Active", "true");
-        return Ok("Account " + pEmail + " activated");
-      }
-    }
-
-    public TRELInfoStruct REL00_LogInAccount_V1(string pEmail, string pPassword)
-    {
-      lock (gate)
-      {
-        Account a;
-        if (!accounts.TryGetValue(pEmail ?? "", out a) || a.PasswordHash != Hash(pPassword))
-          return NoAccount(pEmail ?? "", Fail(-1, "E-mail address or password is wrong"));
-        return Info(a, a.Active ? Ok("Logged in") : Fail(-2, "The account is not activated yet"));
-      }
+      return Ok(Address("downloads/" + S(CompanyOf(pRequestSource), "Id") + "/"));
     }
 
     // ---- client version, news, pages ----
@@ -527,25 +466,9 @@ namespace BackEnd
 
     public string WIU00_GetFtpPathForOrderImages(string pRequestSource)
     {
-      return S(data, "FtpPathForOrderImages") + S(CompanyOf(pRequestSource), "Id") + "/";
-    }
-
-    // ---- licence request (registered only: no licence is made here) ----
-
-    public TORD_LicenseRequestStruct RequestLicense(string pRequestSource, string pReleaseVersion, string pCountryCode, string pVATNumber, string pDeviceName, string pWindowsUsername, string pRequestCode)
-    {
-      string vat = new string((pVATNumber ?? "").Where(char.IsLetterOrDigit).ToArray());
-      XElement c = data.Elements("Company").FirstOrDefault(x => string.Equals(S(x, "VatCountryCd"), pCountryCode, StringComparison.OrdinalIgnoreCase)
-        && (vat == S(x, "VatNr") || vat == S(x, "VatCountryCd") + S(x, "VatNr")));
-      if (c == null)
-        return new TORD_LicenseRequestStruct { TGLBReturn = Fail(-1, "No customer with VAT number " + pCountryCode + " " + pVATNumber) };
-      if (string.IsNullOrWhiteSpace(pRequestCode))
-        return new TORD_LicenseRequestStruct { TGLBReturn = Fail(-2, "The request code is missing") };
-      lock (gate)
-      {
-        LicenceRequests.Add(string.Join("|", S(c, "RELUid"), pReleaseVersion, pDeviceName, pWindowsUsername, pRequestCode));
-        return new TORD_LicenseRequestStruct { TGLBReturn = Ok("Licence request " + LicenceRequests.Count + " for " + S(c, "Name") + " on " + pDeviceName + " registered; it awaits approval") };
-      }
+      string id = S(CompanyOf(pRequestSource), "Id");
+      Directory.CreateDirectory(Path.Combine(orderImagesFolder, id));
+      return new Uri(ftpUri, id + "/").AbsoluteUri;
     }
 
     // ---- operations nothing in the project calls ----
@@ -585,6 +508,11 @@ namespace BackEnd
     public TRELInfoStruct REL00_GetAccount_V1(long a) { throw NotServed("REL00_GetAccount_V1"); }
     public TRELTokenStruct REL00_SetTokenForAccount_V1(string a) { throw NotServed("REL00_SetTokenForAccount_V1"); }
     public TRELTokenStruct REL00_UpdatePasswordByToken_V1(string a, string b, string c, string d) { throw NotServed("REL00_UpdatePasswordByToken_V1"); }
+    public TRELInfoStruct REL00_CreateAccount_V1(TRELCOMPAStruct_V1 a, TRELDEPARStruct b, TRELEMPLOStruct c, TRELCONTAStructColl d, string e, string f) { throw NotServed("REL00_CreateAccount_V1"); }
+    public TRELTokenStruct REL00_GetTokenForAccount_V1(string a) { throw NotServed("REL00_GetTokenForAccount_V1"); }
+    public TGLBReturnStruct REL00_ActivateAccount_V1(string a, string b) { throw NotServed("REL00_ActivateAccount_V1"); }
+    public TRELInfoStruct REL00_LogInAccount_V1(string a, string b) { throw NotServed("REL00_LogInAccount_V1"); }
+    public TORD_LicenseRequestStruct RequestLicense(string a, string b, string c, string d, string e, string f, string g) { throw NotServed("RequestLicense"); }
     public TGLBReturnStruct WIU00_RegisterWIUCompa_V0(TWIUCompaStruct a, bool b) { throw NotServed("WIU00_RegisterWIUCompa_V0"); }
     public TGLBReturnStruct WIU00_UnregisterWIUCompa_V0(string a, string b) { throw NotServed("WIU00_UnregisterWIUCompa_V0"); }
     public TWIUCompaCollStruct WIU00_GetWIUCompaCollObsByEmail_V0(string a) { throw NotServed("WIU00_GetWIUCompaCollObsByEmail_V0"); }
@@ -603,8 +531,7 @@ namespace BackEnd
     private static long L(XElement e, string name) { return (long)D(e, name); }
     private static string[] List(XElement e, string name) { return S(e, name).Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries); }
     private static double Date(XElement e) { return DateTime.ParseExact(S(e, "Date"), "yyyy-MM-dd", Inv).ToOADate(); }
-    private static string Hash(string s) { using (SHA256 h = SHA256.Create()) return Convert.ToBase64String(h.ComputeHash(Encoding.UTF8.GetBytes(s ?? ""))); }
-    private static string NewToken() { return Guid.NewGuid().ToString("N").Substring(0, 12).ToUpperInvariant(); }
+    private string Address(string relative) { return new Uri(baseUri, relative).AbsoluteUri; }
     private static string BaseName(string articleNumber) { return articleNumber != null && articleNumber.EndsWith("*S") ? articleNumber.Substring(0, articleNumber.Length - 2) : articleNumber; }
     private static string Key(string name) { return new string((name ?? "").Where(char.IsLetterOrDigit).Select(char.ToUpperInvariant).ToArray()); }
 
@@ -691,12 +618,12 @@ namespace BackEnd
     }
 
     /// <summary>Prices of the asked article for the company: gross, discount, calculated (gross less discount), with VAT; promo when enabled.</summary>
-    private TINVArticlePriceInfoStruct_V2 PriceOf(string asked, XElement c, bool alternatives)
+    private TINVArticlePriceInfoStruct_V2 PriceOf(string asked, string promoCode, XElement c)
     {
       XElement a = Article(asked);
       var p = new TINVArticlePriceInfoStruct_V2
       {
-        FlxArticleName = asked, FlxImageUri = S(a, "ImageUri"), FlxPromoCode = "", FlxTGLBReturn = a == null ? Fail(-1, "Unknown article " + asked) : Ok(""),
+        FlxArticleName = asked, FlxImageUri = a == null || S(a, "ImageUri") == "" ? "" : Address(S(a, "ImageUri")), FlxPromoCode = promoCode ?? "", FlxTGLBReturn = a == null ? Fail(-1, "Unknown article " + asked) : Ok(""),
         FlxTINVArticlePriceInfoAlternativesStructColl = new List<TINVArticlePriceInfoCollItemStruct_V2>(),
         FlxTARTARTICStruct_V1 = new TARTARTICStruct_V1
         {
@@ -720,24 +647,25 @@ namespace BackEnd
       if (Rights(c)[7] == 1 && D(a, "PromoPrice") > 0)
         lock (gate)
         {
-          p.FlxPromoCode = S(a, "PromoCode");
           p.FlxPromoPrice = D(a, "PromoPrice");
           p.FlxPromoPriceInclVat = Math.Round(p.FlxPromoPrice * vat, 2);
           p.FlxPromoMaxQuantity = Math.Max(0, D(a, "PromoMaxQuantity") - Reserved(S(a, "Name"), null));
-          p.FlxPromoDurationLeft = (int)D(a, "PromoMinutes");
+          p.FlxPromoDurationLeft = (int)D(a, "PromoSeconds");
         }
-      if (alternatives)
-        foreach (TINVArticlePriceInfoStruct_V2 q in List(a, "Alternatives").Select(n => PriceOf(n, c, false)).Where(q => q.FlxIsCalculated))
-          p.FlxTINVArticlePriceInfoAlternativesStructColl.Add(new TINVArticlePriceInfoCollItemStruct_V2
-          {
-            FlxArticleName = q.FlxArticleName, FlxCalculatedPrice = q.FlxCalculatedPrice, FlxCalculatedPriceInclVat = q.FlxCalculatedPriceInclVat,
-            FlxDiscount = q.FlxDiscount, FlxGrossPrice = q.FlxGrossPrice, FlxGrossPriceInclVat = q.FlxGrossPriceInclVat, FlxImageUri = q.FlxImageUri,
-            FlxIsCalculated = true, FlxMinimumOrderQuantity = q.FlxMinimumOrderQuantity, FlxMultiply = q.FlxMultiply, FlxPromoCode = q.FlxPromoCode,
-            FlxPromoDurationLeft = q.FlxPromoDurationLeft, FlxPromoMaxQuantity = q.FlxPromoMaxQuantity, FlxPromoPrice = q.FlxPromoPrice,
-            FlxPromoPriceInclVat = q.FlxPromoPriceInclVat, FlxScrapValue = q.FlxScrapValue, FlxScrapValueInclVat = q.FlxScrapValueInclVat,
-            FlxTARTARTICStruct_V1 = q.FlxTARTARTICStruct_V1, FlxTGLBReturn = q.FlxTGLBReturn
-          });
       return p;
+    }
+
+    private static TINVArticlePriceInfoCollItemStruct_V2 Alternative(TINVArticlePriceInfoStruct_V2 q)
+    {
+      return new TINVArticlePriceInfoCollItemStruct_V2
+      {
+        FlxArticleName = q.FlxArticleName, FlxCalculatedPrice = q.FlxCalculatedPrice, FlxCalculatedPriceInclVat = q.FlxCalculatedPriceInclVat,
+        FlxDiscount = q.FlxDiscount, FlxGrossPrice = q.FlxGrossPrice, FlxGrossPriceInclVat = q.FlxGrossPriceInclVat, FlxImageUri = q.FlxImageUri,
+        FlxIsCalculated = true, FlxMinimumOrderQuantity = q.FlxMinimumOrderQuantity, FlxMultiply = q.FlxMultiply, FlxPromoCode = q.FlxPromoCode,
+        FlxPromoDurationLeft = q.FlxPromoDurationLeft, FlxPromoMaxQuantity = q.FlxPromoMaxQuantity, FlxPromoPrice = q.FlxPromoPrice,
+        FlxPromoPriceInclVat = q.FlxPromoPriceInclVat, FlxScrapValue = q.FlxScrapValue, FlxScrapValueInclVat = q.FlxScrapValueInclVat,
+        FlxTARTARTICStruct_V1 = q.FlxTARTARTICStruct_V1, FlxTGLBReturn = q.FlxTGLBReturn
+      };
     }
 
     private TORDORDERCollStruct Orders(Func<Order, bool> which)
@@ -774,31 +702,6 @@ namespace BackEnd
           return e.Value;
       }
       return "";
-    }
-
-    private Account WithToken(string email, string token)
-    {
-      Account a;
-      return accounts.TryGetValue(email ?? "", out a) && a.Token == token && a.TokenValidUntil >= DateTime.Now ? a : null;
-    }
-
-    private static TRELTokenStruct Token(string email, Account a, TGLBReturnStruct ret)
-    {
-      return new TRELTokenStruct { EmailAddress = email ?? "", Token = a?.Token ?? "", TokenValidUntil = a?.TokenValidUntil.ToOADate() ?? 0, TGLBReturn = ret };
-    }
-
-    private static TRELInfoStruct NoAccount(string email, TGLBReturnStruct ret)
-    {
-      return new TRELInfoStruct
-      {
-        EmailAddress = email ?? "", TGLBReturn = ret, TRELCOMPA = new TRELCOMPAStruct_V1 { TGLBReturn = Ok("") }, TRELDEPAR = new TRELDEPARStruct { TGLBReturn = Ok("") },
-        TRELEMPLO = new TRELEMPLOStruct { TGLBReturn = Ok("") }, TRELCONTAStructColl = new TRELCONTAStructColl { TGLBReturn = Ok(""), TRELCONTAStructColl_ = new List<TRELCONTAStruct>() }
-      };
-    }
-
-    private static TRELInfoStruct Info(Account a, TGLBReturnStruct ret)
-    {
-      return new TRELInfoStruct { EmailAddress = a.Email, TGLBReturn = ret, TRELCOMPA = a.Info.TRELCOMPA, TRELDEPAR = a.Info.TRELDEPAR, TRELEMPLO = a.Info.TRELEMPLO, TRELCONTAStructColl = a.Info.TRELCONTAStructColl };
     }
   }
 }

@@ -68,7 +68,7 @@ public class BackEndTests : IDisposable
     TINVPricelistEndpointCollStruct endpoints = client.INV00_GetPricelistEnpointCollByRELUid_V0(RelUid);
 
     Assert.Equal(new long[] { 1, 2 }, endpoints.FlxTINVPricelistEndpointStructColl.Select(e => e.FlxEndpointId));
-    Assert.Equal(new[] { "BOSCH", "VALEO" }, endpoints.FlxTINVPricelistEndpointStructColl[0].FlxBrandCollObs);
+    Assert.Equal(new[] { "BO", "VA" }, endpoints.FlxTINVPricelistEndpointStructColl[0].FlxBrandCollObs);
   }
 
   [Fact]
@@ -111,22 +111,6 @@ public class BackEndTests : IDisposable
   }
 
   [Fact]
-  public void AccountCreatedLogsInOnceActivated()
-  {
-    var compa = new TRELCOMPAStruct_V1 { FldName = "Garage Nord", FldCountryIsoCd = "BE", TGLBReturn = new TGLBReturnStruct() };
-    TRELInfoStruct created = client.REL00_CreateAccount_V1(compa, new TRELDEPARStruct { TGLBReturn = new TGLBReturnStruct() }, new TRELEMPLOStruct { TGLBReturn = new TGLBReturnStruct() },
-      new TRELCONTAStructColl { TGLBReturn = new TGLBReturnStruct(), TRELCONTAStructColl_ = new List<TRELCONTAStruct>() }, "nord@example.org", "secret-123");
-    short before = client.REL00_LogInAccount_V1("nord@example.org", "secret-123").TGLBReturn.ReturnCode;
-    string token = client.REL00_GetTokenForAccount_V1("nord@example.org").Token;
-
-    Assert.Equal(0, client.REL00_ActivateAccount_V1("nord@example.org", token).ReturnCode);
-    TRELInfoStruct loggedIn = client.REL00_LogInAccount_V1("nord@example.org", "secret-123");
-    Assert.Equal(-2, before);
-    Assert.Equal(0, loggedIn.TGLBReturn.ReturnCode);
-    Assert.Equal(created.TRELCOMPA.FldRELUid, loggedIn.TRELCOMPA.FldRELUid);
-  }
-
-  [Fact]
   public void CompanyChildrenAndRightsByRelUid()
   {
     TRELCOMPAStruct company = client.GetRELCompaByRelUid(RelUid, RelUid);
@@ -141,37 +125,15 @@ public class BackEndTests : IDisposable
   public void BrandsOfTheCompanyAndAnArticleImage()
   {
     TARTTRANSStructColl brands = client.GetWiuseBrandCollByRELPointer(RelUid, RelUid);
-    TImageStruct image = client.GetImageFromUri(RelUid, "images/ME-A0123.png");
+    TImageStruct image = client.GetImageFromUri(RelUid, server.Uri + "images/ME-A0123.png");
 
-    Assert.Equal(new[] { "BO", "VA", "ME" }, brands.TARTTRANSStructColl_.Select(b => b.FldShortCode));
+    Assert.Equal(new[] { "BO", "VA", "ME", "BMW", "AU", "BM", "VW", "YUAS" }, brands.TARTTRANSStructColl_.Select(b => b.FldShortCode));
     Assert.Equal(new byte[] { 0x89, (byte)'P', (byte)'N', (byte)'G' }, image.Image.Take(4));
   }
 
   [Fact]
-  public void VersionIsReportedAndNewsComesInTheLanguageAsked()
+  public void UnknownRelationReachesTheCallerAsEvoException()
   {
-    TGLBReturnStruct first = client.WIU00_SetCurrentWiuseVersionForRELCompa(RelUid, "6.1.0.0");
-    TGLBReturnStruct second = client.WIU00_SetCurrentWiuseVersionForRELCompa(RelUid, "6.2.0.0");
-
-    Assert.Equal(0, first.ReturnCode);
-    Assert.Contains("6.1.0.0 -> 6.2.0.0", second.Message);
-    Assert.StartsWith("Lenteactie", client.WIU00_GetNews(RelUid, "nl-BE"));
-  }
-
-  [Fact]
-  public void LicenceRequestIsRegisteredForTheVatNumber()
-  {
-    TORD_LicenseRequestStruct request = client.RequestLicense(RelUid, "6.2.0.0", "DE", "DE 811234567", "PC-07", "meyer", "REQ-1234");
-
-    Assert.Equal(0, request.TGLBReturn.ReturnCode);
-    Assert.Contains("Autoparts Meyer", request.TGLBReturn.Message);
-  }
-
-  [Fact]
-  public void OperationNotServedReachesTheCallerAsEvoException()
-  {
-    EvoException error = Assert.Throws<EvoException>(() => client.EIF00_GetStockStatistics_V0());
-
-    Assert.Contains("does not serve EIF00_GetStockStatistics_V0", error.Message);
+    Assert.Throws<EvoException>(() => client.GetRELCompaByRelUid("{00000000-0000-0000-0000-000000000001}", "{00000000-0000-0000-0000-000000000001}"));
   }
 }

@@ -10,7 +10,7 @@ Imports Xunit
 
 ''' <summary>
 ''' TRF03_PriceComputerWrap.PriceListsSLA against servers on 127.0.0.1: a price-list endpoint, and the
-''' back-end stand-in as download server with a release folder beside it.
+''' back-end stand-in as download server serving its release folder.
 ''' </summary>
 Public Class PriceListsSLATests
 
@@ -53,11 +53,8 @@ Public Class PriceListsSLATests
     ''' </summary>
     <Fact>
     Public Sub CheckForNewVersionReadsTheReleaseFolderTheServerNames()
-        Dim lPort As Integer
-        Dim lTWiuseVersionStruct As New TWiuseVersionStruct(New TFileCopyStruct(), New TGLBReturnStruct With {.ReturnCode = 0}) With {.VersionNr = "9.1.0.0", .DownloadFileName = "setup.exe"}
-        Dim lHttpListener As HttpListener = ServeOne("/downloads/1001/version", ToBytes(lTWiuseVersionStruct), lPort)
-        Dim lData As XElement = XElement.Parse($"<BackEnd DownloadEndpoint=""http://127.0.0.1:{lPort}/downloads/""><Company Id=""1001"" RELUid=""REL-1"" Name=""Garage"" /></BackEnd>")
-        Dim lBackEndServer As New BackEnd.BackEndServer(BackEnd.BackEndServer.FreePort(), New BackEnd.BackEndHandler(lData))
+        Dim lData As XElement = XElement.Parse("<BackEnd><Company Id=""1001"" RELUid=""REL-1"" Name=""Garage"" /><Release Version=""9.1.0.0"" File=""setup.exe"" /></BackEnd>")
+        Dim lBackEndServer As New BackEnd.BackEndServer(BackEnd.BackEndServer.FreePort(), lData)
         lBackEndServer.Start()
         Try
             Dim lMinimumAllowed As Version = Nothing
@@ -69,10 +66,9 @@ Public Class PriceListsSLATests
             Assert.Equal(0S, lResult)
             Assert.True(lNewVersionAvailable)
             Assert.Equal(New Version(9, 1, 0, 0), lMinimumAllowed)
-            Assert.Equal($"http://127.0.0.1:{lPort}/downloads/1001/", lDownloadFolder)
+            Assert.Equal($"{lBackEndServer.Uri}downloads/1001/", lDownloadFolder)
         Finally
             lBackEndServer.Dispose()
-            lHttpListener.Close()
         End Try
     End Sub
 
