@@ -211,10 +211,10 @@ Partial Public Class PBLMainExt
             If lReturnCode = 0 Then
                 lPosition = "4.0"
                 lTPricelistInfoUIType.flxTINVPricelistDownloaded = lTPricelistInfoUIType.flxTINVPricelistServer
-                ' A brand already recorded for the same endpoint is replaced, the first download of a
-                ' brand is added, and the list is saved. These comparisons are case-insensitive
-                ' under Option Compare Text.
-                Dim lTINVPricelistType As TINVPricelistType = TINVPricelistCollObsDownloaded.FirstOrDefault(Function(p) p.flxEndpoint = lTPricelistInfoUIType.flxTINVPricelistServer.flxEndpoint AndAlso p.flxBrand = lTPricelistInfoUIType.flxTINVPricelistServer.flxBrand)
+                ' A brand already recorded, or its placeholder, is replaced (the overview finds it by
+                ' brand alone), the first download of a brand is added, and the list is saved. These
+                ' comparisons are case-insensitive under Option Compare Text.
+                Dim lTINVPricelistType As TINVPricelistType = TINVPricelistCollObsDownloaded.FirstOrDefault(Function(p) p.flxBrand = lTPricelistInfoUIType.flxTINVPricelistServer.flxBrand)
                 If lTINVPricelistType IsNot Nothing Then
                     lPosition = "4.1"
                     Dim lIndex As Integer = TINVPricelistCollObsDownloaded.IndexOf(lTINVPricelistType)

@@ -339,10 +339,10 @@ Partial Public Class PBLMainExt
                                                                 ' 4.5
                                                                 lLogPrefix = "4.5"
 
-                                                                ' Each entry overwrites the last, so entries of 3
-                                                                ' and 4 leave 4 here, where the cart item would get
-                                                                ' 7.
-                                                                lAlternativeArticle.QuantitySupplierStock = lStockinfo.QuantityInStock
+                                                                ' Quantities from all stock entries are added
+                                                                ' together, as for the cart item. Entries of 3 and 4
+                                                                ' give 7.
+                                                                lAlternativeArticle.QuantitySupplierStock += lStockinfo.QuantityInStock
 
                                                             Next
                                                         End If

@@ -101,7 +101,7 @@ Partial Public Class PBLMainExt
                     ' The response replaces the request collection, and only its FlxTGLBReturn
                     ' decides whether anything is applied. A non-zero code is returned
                     ' unchanged and leaves all articles as they were.
-                    vTINVArticlePriceInfoCollStruct = Thrift03Client.WIU00_CalculateArticlePricesInclAlternatives_V2(TRELCompa.fldRELUid, ActiveCurrency, False, TShoppingCartActive.IsAlphaScaleOrder, String.Empty, String.Empty, vTINVArticlePriceInfoCollStruct)
+                    vTINVArticlePriceInfoCollStruct = Thrift03Client.WIU00_CalculateArticlePricesInclAlternatives_V2(TRELCompa.fldRELUid, ActiveCurrency, pSearchNewAlternatives, TShoppingCartActive.IsAlphaScaleOrder, String.Empty, String.Empty, vTINVArticlePriceInfoCollStruct)
                     vReturnCode = vTINVArticlePriceInfoCollStruct.FlxTGLBReturn.ReturnCode
 
                     ' Walk the options
@@ -119,7 +119,7 @@ Partial Public Class PBLMainExt
                             End If
 
                             ' Search the correct one from the collection
-                            vTINVArticlePriceInfoStruct = vTINVArticlePriceInfoCollStruct.FlxTINVArticlePriceInfoStructColl.FirstOrDefault(Function(pItem) pItem.FlxPromoCode.ToUpper.Equals(vActualArticle.PromoUID.ToString("B").ToUpper))
+                            vTINVArticlePriceInfoStruct = vTINVArticlePriceInfoCollStruct.FlxTINVArticlePriceInfoStructColl.FirstOrDefault(Function(pItem) pItem.FlxArticleName = vActualArticle.Name AndAlso pItem.FlxPromoCode.ToUpper.Equals(vActualArticle.PromoUID.ToString("B").ToUpper))
                             ' A cart item without a matching result keeps its old prices,
                             ' quantity and flags.
                             If vTINVArticlePriceInfoStruct IsNot Nothing Then
@@ -159,9 +159,9 @@ Partial Public Class PBLMainExt
                                     For vCounter As Integer = vActualArticle.Alters.Count - 1 To 0 Step -1
                                         vActualAlternative = vActualArticle.Alters(vCounter)
 
-                                        ' Alternatives are matched by PromoUID in the same way
+                                        ' Alternatives are matched by name and PromoUID in the same way
                                         ' as the top-level article.
-                                        vTINVArticlePriceInfoCollItemStruct = vTINVArticlePriceInfoStruct.FlxTINVArticlePriceInfoAlternativesStructColl.FirstOrDefault(Function(pItem) pItem.FlxPromoCode.ToUpper.Equals(vActualAlternative.PromoUID.ToString("B").ToUpper))
+                                        vTINVArticlePriceInfoCollItemStruct = vTINVArticlePriceInfoStruct.FlxTINVArticlePriceInfoAlternativesStructColl.FirstOrDefault(Function(pItem) pItem.FlxArticleName = vActualAlternative.Name AndAlso pItem.FlxPromoCode.ToUpper.Equals(vActualAlternative.PromoUID.ToString("B").ToUpper))
                                         If vTINVArticlePriceInfoCollItemStruct IsNot Nothing Then
                                             ' An alternative is kept only when the response
                                             ' holds it with a calculated price above zero. One
@@ -205,7 +205,7 @@ Partial Public Class PBLMainExt
 
                                     ' New alternatives are found by name here, ignoring case
                                     ' under Option Compare Text, while the loop above matches
-                                    ' by PromoUID. Only descriptions and price fields are
+                                    ' by name and PromoUID. Only descriptions and price fields are
                                     ' filled in, and PromoUID is not set here.
                                     If Not vActualArticle.Alters.Any(Function(pItem) pItem.Name = vTINVArticlePriceInfoCollItemStruct.FlxTARTARTICStruct_V1.FldName) Then
                                         ' The same rule applies as above: an alternative

@@ -835,7 +835,9 @@ Imports LyTRF03C_WMSExternal
         tmpClone.Description1 = Me.Description1
         tmpClone.Description2 = Me.Description2
         tmpClone.Description3 = Me.Description3
+        tmpClone.IsUnavailable = Me.IsUnavailable
 
+        tmpClone.Currency = Me.Currency
         tmpClone.PurchasePrice = Me.PurchasePrice
         tmpClone.HasPurchasePrice = Me.HasPurchasePrice
         tmpClone.HasValidatedPrice = Me.HasValidatedPrice

@@ -63,14 +63,13 @@ Public Class TShoppingCartType
         LastCarSearchedUri = String.Empty
         LicensePlate = String.Empty
         Model = String.Empty
-        ' OrderReference is cleared before Reference, so AreEqualReferences is decided against the
-        ' Reference still in place. On a new cart that Reference is Nothing, and the flag ends
-        ' False.
+        ' Reference is cleared before OrderReference, so AreEqualReferences is decided against the
+        ' empty Reference and the two start linked.
+        Reference = String.Empty
         OrderReference = String.Empty
         ' The default preferred delivery date is tomorrow. DefineMinimalDeliveryDate may move it
         ' later.
         PrefferedDeliveryDate = Today.AddDays(1)
-        Reference = String.Empty
         TARTSearchPlatform = Nothing
         TShoppingCartItemCollObs = New TShoppingCartItemCollObsType
         Vin = String.Empty

@@ -254,13 +254,11 @@ namespace BackEnd
         reply.PromoPrice = D(a, "PromoPrice");
         reply.ReservedQuantity = granted;
         reply.ReservedDurationLeft = granted > 0 ? (int)D(a, "PromoSeconds") : 0;
+        // A sold-out promotion reserves nothing (code 0): the client then bills the whole quantity at the normal price.
         if (granted > 0)
           reservations[uid] = new Reservation { Uid = uid, RELUid = S(c, "RELUid"), ArticleName = S(a, "Name"), Quantity = granted, Until = DateTime.Now.AddSeconds(D(a, "PromoSeconds")) };
         else
-        {
           reservations.Remove(uid);
-          reply.TGLBReturn = Fail(-2, "The promotion on " + S(a, "Name") + " is sold out");
-        }
       }
       return reply;
     }

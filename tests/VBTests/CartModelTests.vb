@@ -83,7 +83,8 @@ Public Class CartModelTests
 
     <Fact>
     Public Sub DeepCloneCopiesLinesArticlesAndAlternativesIntoNewObjects()
-        Dim lItem = NewItem("AB-1", 10D, 6D, 5)
+        Dim lItem = NewItem("AB-1", 10D, 6D, 5, "GBP")
+        lItem.TArticle.IsUnavailable = True
         lItem.NormalQuantity = 3
         lItem.PromoQuantity = 2
         lItem.TArticle.PromoPrice = 4D
@@ -98,6 +99,8 @@ Public Class CartModelTests
         Assert.NotSame(lItem.TArticle, lCloneItem.TArticle)
         Assert.Equal({5S, 3S, 2S}, {lCloneItem.Quantity, lCloneItem.NormalQuantity, lCloneItem.PromoQuantity})
         Assert.Equal(26D, lCloneItem.TotalPurchasePrice)
+        Assert.Equal(ChrW(163), lCloneItem.TArticle.CurrencyText)
+        Assert.True(lCloneItem.TArticle.IsUnavailable)
         Assert.Equal("AB-9", lCloneItem.TArticle.Alters(0).Name)
         Assert.NotSame(lItem.TArticle.Alters(0), lCloneItem.TArticle.Alters(0))
     End Sub
@@ -106,6 +109,7 @@ Public Class CartModelTests
     Public Sub CartsXmlIsWrittenAndReadBackUnderShoppingCarts()
         Dim lCart As New TShoppingCartType
         lCart.Reference = "REF-1"
+        Assert.Equal("REF-1", lCart.OrderReference)
         lCart.TSearchMethod = TSearchMethodEnum.VIN
         lCart.Vin = "WVW1234"
         lCart.IsActive = True

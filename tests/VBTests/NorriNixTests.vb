@@ -87,29 +87,35 @@ Public Class NorriNixTests
         Assert.Equal("x", lCopy.fldDummy_53)
     End Sub
 
-    ' L4: FillStructThrift then FillTypeThrift fill the object the caller passes in.
+    ' L4: each late-bound pair fills the caller's struct of its own version and reads it back as its
+    ' typed twin does.
     <Fact>
-    Public Sub ThriftFillsTheCallersObjectAndReadsItBack()
-        Dim lStruct As Object = New NorriNix.STRUCT.TINVINVHD2Struct_V3
-        NewHeader().FillStructThrift_V3(lStruct)
-
+    Public Sub ThriftPairsFillAndReadTheCallersStructOfEachVersion()
         Dim lCopy As New TINVINVHD2Ext
-        lCopy.FillTypeThrift_V3(lStruct)
-        Assert.Equal("2024-0007", lCopy.fldInvoiceNr)
-        Assert.Equal(42L, lCopy.fldUserId)
-        Assert.Equal(New Date(2024, 1, 1), lCopy.fldINVStartPeriodDt)
-        Assert.True(lCopy.IsExported)
-    End Sub
-
-    <Fact>
-    Public Sub UnversionedThriftFillsTheCallersStruct()
         Dim lStruct As Object = New NorriNix.STRUCT.TINVINVHD2Struct
         NewHeader().FillStructThrift(lStruct)
+        Assert.Equal(10L, CType(lStruct, NorriNix.STRUCT.TINVINVHD2Struct).fldFlagSet1)
+        lCopy.FillTypeThrift(lStruct)
+        Assert.Equal({"2024-0007", "x", ""}, {lCopy.fldInvoiceNr, lCopy.fldDummy_53, lCopy.fldPeppolStatus})
+        Assert.Equal(0L, lCopy.fldUserId)
 
-        Dim lFilled As NorriNix.STRUCT.TINVINVHD2Struct = CType(lStruct, NorriNix.STRUCT.TINVINVHD2Struct)
-        Assert.Equal(7L, lFilled.fldInvoiceId)
-        Assert.Equal(10L, lFilled.fldFlagSet1)
-        Assert.Equal("x", lFilled.fldDummy_92)
+        lStruct = New NorriNix.STRUCT.TINVINVHD2Struct_V1
+        NewHeader().FillStructThrift_V1(lStruct)
+        lCopy.FillTypeThrift_V1(lStruct)
+        Assert.Equal(42L, lCopy.fldUserId)
+        Assert.Equal({"", ""}, {lCopy.fldDummy_53, lCopy.fldPeppolStatus})
+
+        lStruct = New NorriNix.STRUCT.TINVINVHD2Struct_V2
+        NewHeader().FillStructThrift_V2(lStruct)
+        lCopy.FillTypeThrift_V2(lStruct)
+        Assert.Equal({"SENT", "x"}, {lCopy.fldPeppolStatus, lCopy.fldDummy_53})
+        Assert.Equal(Date.MinValue, lCopy.fldINVStartPeriodDt)
+
+        lStruct = New NorriNix.STRUCT.TINVINVHD2Struct_V3
+        NewHeader().FillStructThrift_V3(lStruct)
+        lCopy.FillTypeThrift_V3(lStruct)
+        Assert.Equal(New Date(2024, 1, 1), lCopy.fldINVStartPeriodDt)
+        Assert.True(lCopy.IsExported)
     End Sub
 
     Private Shared Function NewPriceInfo(ByVal pName As String) As TINVArticlePriceInfoType

@@ -348,10 +348,10 @@ Public Class TINVINVHD2Ext
         fldCurrency = pTINVINVHD2Struct.fldCurrency
         fldTBL_CATEG_ID = pTINVINVHD2Struct.fldTBL_CATEG_ID
         fldFlagSet1 = pTINVINVHD2Struct.fldFlagSet1
-        fldUserId = pTINVINVHD2Struct.fldUserId
-        fldPeppolId = pTINVINVHD2Struct.fldPeppolId
-        fldPeppolStatus = pTINVINVHD2Struct.fldPeppolStatus
-        fldDummy_53 = pTINVINVHD2Struct.fldDummy_57
+        fldUserId = 0
+        fldPeppolId = Guid.Empty
+        fldPeppolStatus = ""
+        fldDummy_53 = pTINVINVHD2Struct.fldDummy_92
     End Sub
 
     ''' <summary>
@@ -451,8 +451,6 @@ Public Class TINVINVHD2Ext
         pTINVINVHD2Struct.fldTBL_CATEG_ID = fldTBL_CATEG_ID
         pTINVINVHD2Struct.fldFlagSet1 = fldFlagSet1
         pTINVINVHD2Struct.fldUserId = fldUserId
-        pTINVINVHD2Struct.fldPeppolId = Guid.Empty
-        pTINVINVHD2Struct.fldPeppolStatus = ""
         pTINVINVHD2Struct.fldDummy_84 = ""
     End Sub
 
@@ -487,7 +485,7 @@ Public Class TINVINVHD2Ext
         fldUserId = pTINVINVHD2Struct.fldUserId
         fldPeppolId = Guid.Empty
         fldPeppolStatus = ""
-        fldDummy_53 = pTINVINVHD2Struct.fldDummy_57
+        fldDummy_53 = pTINVINVHD2Struct.fldDummy_84
     End Sub
 
     ''' <summary>
@@ -591,7 +589,7 @@ Public Class TINVINVHD2Ext
         pTINVINVHD2Struct.fldUserId = fldUserId
         pTINVINVHD2Struct.fldPeppolId = fldPeppolId
         pTINVINVHD2Struct.fldPeppolStatus = fldPeppolStatus
-        pTINVINVHD2Struct.fldDummy_53 = fldDummy_53
+        pTINVINVHD2Struct.fldDummy_57 = fldDummy_53
     End Sub
 
     ''' <summary>

@@ -13,7 +13,7 @@ Namespace TYPES
     End Class
 
     Public Class TRELLicenseTemplateContentCollObsType
-        Inherits ObservableCollection(Of TRELLicenseTemplateContentCollObsType)
+        Inherits ObservableCollection(Of TRELLicenseTemplateContentLineType)
     End Class
 
     ''' <summary>
