@@ -145,6 +145,14 @@ Public Class NorriNixTests
         Assert.Equal("A1", lStruct.flxTARTARTICStruct_V1.fldName)
         Assert.Equal(2, lStruct.flxTINVArticlePriceInfoAlternativesStructColl.Length)
         Assert.Equal("ALT2", lStruct.flxTINVArticlePriceInfoAlternativesStructColl(1).flxArticleName)
+
+        ' A cleared instance sends no minimum order quantity or multiply flag of its earlier use.
+        lInfo.flxMinimumOrderQuantity = 5D
+        lInfo.flxMultiply = True
+        lInfo.Clear()
+        Dim lCleared As NorriNix.STRUCT.TYPES.TINVArticlePriceInfoStruct = lInfo.FillStruct()
+        Assert.Equal(0D, lCleared.flxMinimumOrderQuantity)
+        Assert.False(lCleared.flxMultiply)
     End Sub
 
     <Fact>

@@ -246,6 +246,8 @@ Public Class TINVArticlePriceInfoType
         flxGrossPrice = Decimal.Zero
         flxGrossPriceInclVat = Decimal.Zero
         flxIsCalculated = False
+        flxMinimumOrderQuantity = Decimal.Zero
+        flxMultiply = False
         flxNetPrice = Decimal.Zero
         flxNetPriceInclVat = Decimal.Zero
         flxPromoMaxQuantity = Decimal.Zero
