@@ -104,7 +104,7 @@ Partial Public Class PBLMainExt
 
                                 UpdateStatusBarMessage(My.Resources.Invalid_amount_of_columns_on_l & lIndex + 1 & ", " & lColumn.Count & My.Resources._columns_found_3_expected, TStatusBarMessageTypeEnum.Validation)
 
-                                Exit For
+                                Exit Try
 
                             Else
 
@@ -131,27 +131,27 @@ Partial Public Class PBLMainExt
 
                                             UpdateStatusBarMessage(My.Resources.Invalid_part_number_on_line & lIndex + 1 & My.Resources._at_least_1_alphanumeric_chara, TStatusBarMessageTypeEnum.Validation)
 
-                                            Exit For
+                                            Exit Try
 
                                         ElseIf lArticleName.Length > 70 Then
 
                                             UpdateStatusBarMessage(My.Resources.Invalid_part_number_on_line & lIndex + 1 & My.Resources._Part_number_can_t_be_more_tha, TStatusBarMessageTypeEnum.Validation)
 
-                                            Exit For
+                                            Exit Try
 
                                         End If
                                     Else
 
                                         UpdateStatusBarMessage(My.Resources.Invalid_character_found_on_lin & lIndex + 1 & My.Resources.for_amount_positive_integer_ex, TStatusBarMessageTypeEnum.Validation)
 
-                                        Exit For
+                                        Exit Try
 
                                     End If
                                 Else
 
                                     UpdateStatusBarMessage(My.Resources.Unknown_brand_on_line & lIndex + 1, TStatusBarMessageTypeEnum.Validation)
 
-                                    Exit For
+                                    Exit Try
 
                                 End If
                             End If
@@ -382,9 +382,13 @@ Partial Public Class PBLMainExt
                     For Each U_ShoppingCartItem As TShoppingCartItemType In lTShoppingCartItemCollObs
 
                         lArticleNumber = String.Empty
-                        ' Quantities are matched to priced items by position. Output row n takes
-                        ' the quantity from data line n of the file.
-                        lQuantity = lItems(lPos).Split(vbTab)(2)
+                        ' Quantities are matched to priced items by position only when the counts
+                        ' match. Otherwise the quantity set during pricing is used.
+                        If lTShoppingCartItemCollObs.Count = lItems.Count Then
+                            lQuantity = lItems(lPos).Trim.Split(vbTab)(2)
+                        Else
+                            lQuantity = U_ShoppingCartItem.Quantity
+                        End If
 
                         lStringBuilder.Append(U_ShoppingCartItem.TArticle.Name)
                         lStringBuilder.Append(vbTab)
@@ -413,7 +417,7 @@ Partial Public Class PBLMainExt
                 End If
             End If
 
-            If lReturnCode = 0 Then
+            If lReturnCode = 0 AndAlso (lDialogResult = System.Windows.Forms.DialogResult.OK OrElse lDialogResult = System.Windows.Forms.DialogResult.Yes) Then
                 UpdateStatusBarMessage(My.Resources.Price_request_successful, TStatusBarMessageTypeEnum.Info)
             End If
 
@@ -803,6 +807,8 @@ Partial Public Class PBLMainExt
         Dim lDispatcherOperation = System.Windows.Threading.Dispatcher.CurrentDispatcher.BeginInvoke(priority, New DispatcherOperationCallback(AddressOf ExitFrameOperation), lDispatcherFrame)
 
         If Dispatcher.CheckAccess Then
+
+            System.Windows.Threading.Dispatcher.PushFrame(lDispatcherFrame)
 
             If lDispatcherOperation.Status <> DispatcherOperationStatus.Completed Then
                 lDispatcherOperation.Abort()
