@@ -408,6 +408,7 @@ Partial Public Class PBLMainExt
                     oImageEncoder.Frames.Add(BitmapFrame.Create(rtb))
                     oMS = New MemoryStream
                     oImageEncoder.Save(oMS)
+                    oMS.Position = 0
 
                     oPrintDocument = New PrintDocument
                     oPrintDocument.DefaultPageSettings.Landscape = True
