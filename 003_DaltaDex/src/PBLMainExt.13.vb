@@ -283,7 +283,7 @@ Partial Public Class PBLMainExt
             TLog.ClassName = Me.GetType().FullName
             TLog.MethodName = System.Reflection.MethodBase.GetCurrentMethod().Name
             TLog.Exception = ex
-            TLog.UniqueLocation = New Guid("{8BA604E1-AD7B-4157-9AE9-95B391986507}")
+            TLog.UniqueLocation = New Guid("{5E2C7A91-3B4D-4F86-A1C0-7D9E2B64F318}")
             TLog.FriendlyCode = lReturnCode
             TLog.Message = "Exception occurred"
             TLog.Position = lPosition
