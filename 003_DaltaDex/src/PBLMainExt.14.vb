@@ -74,6 +74,8 @@ Partial Public Class PBLMainExt
         Dim lFileStream As Stream = Nothing
         Dim hasInvalidArticles As Boolean
         Dim lOrderImgsBytes As ObservableCollection(Of Byte())
+        Dim lAddedInProcess As Boolean
+        Dim lOrderPlaced As Boolean
 
         Try
             Mouse.OverrideCursor = Cursors.Wait
@@ -130,6 +132,7 @@ Partial Public Class PBLMainExt
             Else
                 lErrorInProc = "2.1"
                 TShoppingCartsInProcessDictionary.Add(TShoppingCartActive.Id, TShoppingCartActive)
+                lAddedInProcess = True
             End If
 
             If lReturnCode = 0 Then
@@ -379,15 +382,16 @@ Partial Public Class PBLMainExt
 
                 lErrorInProc = "3.15"
                 ' The entry is removed whatever the send returned, so a failed cart can be sent
-                ' again. An exception thrown before this point leaves the entry in place, and
-                ' later attempts for this cart are refused with -100.
+                ' again. An exception thrown before this point has the entry removed in Catch.
                 TShoppingCartsInProcessDictionary.Remove(TShoppingCartActive.Id)
+                lAddedInProcess = False
 
                 If lReturnCode = 0 Then
                     lErrorInProc = "4.0"
                     ' The id is recorded before the cart is deleted, so it blocks a resend even if
                     ' the deletion or the switch to search fails.
                     TOrderedIdsCollObs.Add(TShoppingCartActive.Id)
+                    lOrderPlaced = True
 
                     If ShowPopupOnSuccesfullOrder Then
                         lErrorInProc = "4.1"
@@ -429,7 +433,7 @@ Partial Public Class PBLMainExt
 
                 ' Images go up only after a send that returned 0 without the reservation message,
                 ' since their names need the order id from the server.
-                If lReturnCode = 0 AndAlso Not hasInvalidArticles Then
+                If lOrderPlaced AndAlso Not hasInvalidArticles Then
 
                     ' Failures while uploading images are logged and reported here but leave
                     ' lReturnCode unchanged, so the order still counts as placed and the method
@@ -521,6 +525,10 @@ Partial Public Class PBLMainExt
             TLog.Message = "Exception occurred"
             TLog.Position = lErrorInProc
             TLogCollObs.Add(TLog)
+
+            If lAddedInProcess Then
+                TShoppingCartsInProcessDictionary.Remove(TShoppingCartActive.Id)
+            End If
 
             lReturnCode = -1
         Finally
