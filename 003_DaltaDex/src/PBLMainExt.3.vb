@@ -279,8 +279,9 @@ Partial Public Class PBLMainExt
                 CloseApplication()
             End If
 
-            ' These three calls run even after CloseApplication above. Each assignment replaces
-            ' the previous code, so only GetNews decides whether the three timers start.
+            ' CloseApplication ends the process, so these three calls run only when start-up
+            ' succeeded. Each assignment replaces the previous code, so only GetNews decides
+            ' whether the three timers start.
             MainWindowLoadedActions = CheckForNewVersion()
 
             MainWindowLoadedActions = SetCurrentWiuseVersionForRELCompa()
@@ -347,6 +348,11 @@ Partial Public Class PBLMainExt
                 pTArticle.Alters = New TArticleCollObsType
                 pTArticle.Alters.Add(pTShoppingCartItem.TArticle.DeepClone)
                 lMessage = "2.2"
+            End If
+
+            If pTShoppingCartItem.TArticle.PromoUID <> Guid.Empty Then
+                Thrift03Client.WIU00_PPSetReleaseReserved_V0(pUnitUid:=TRELCompa.fldRELUid,
+                                                             pPromoUID:=pTShoppingCartItem.TArticle.PromoUID.ToString("B"))
             End If
 
             pTShoppingCartItem.TArticle = pTArticle
@@ -430,10 +436,10 @@ Partial Public Class PBLMainExt
 
         Try
             lMessage = "1.0"
-            ' The search text is the second "-" segment of the name. A name without "-" throws
-            ' here, ImageForText stays unchanged, and the result is -1.
+            ' The search text is the second "-" segment of the name, or the whole name when it
+            ' has no "-".
             lStringArray = pTArticle.Name.Split("-")
-            lStringToSearchOn = lStringArray(1)
+            lStringToSearchOn = If(lStringArray.Length > 1, lStringArray(1), pTArticle.Name)
             ImageForText = My.Resources.Resources.Image_for_article + pTArticle.Name
 
 
@@ -449,15 +455,14 @@ Partial Public Class PBLMainExt
                     HasByteArrayImage = True
                 Else
                     HasNoByteArrayImage = True
-                    ' The search uses the brand and the second name segment, with no encoding of
-                    ' either.
-                    ImageWebPageSource = "https://www.google.com/search?q=" + pTArticle.Brand + " " + lStringArray(1) + "&tbm=isch"
+                    ' The search uses the brand and the search text, encoded for the query.
+                    ImageWebPageSource = "https://www.google.com/search?q=" + Uri.EscapeDataString(pTArticle.Brand + " " + lStringToSearchOn) + "&tbm=isch"
                 End If
                 lMessage = "1.2"
             Else
 
                 lMessage = "2.1"
-                ImageWebPageSource = "https://www.google.com/search?q=" + pTArticle.Brand + " " + lStringArray(1) + "&tbm=isch"
+                ImageWebPageSource = "https://www.google.com/search?q=" + Uri.EscapeDataString(pTArticle.Brand + " " + lStringToSearchOn) + "&tbm=isch"
                 HasImageToShow = True
                 HasNoByteArrayImage = True
 
@@ -509,13 +514,13 @@ Partial Public Class PBLMainExt
                     lTGLBReturnStruct = Thrift03Client.WIU00_PPSetReleaseReserved_V0(pUnitUid:=TRELCompa.fldRELUid,
                                                                           pPromoUID:=lTShoppingCartItem.TArticle.PromoUID.ToString("B"))
                     If Not lDictionary.ContainsKey(lTShoppingCartItem.TArticle.Name) Then
-                        lDictionary.Add(lTShoppingCartItem.TArticle.Name, 0)
+                        lDictionary.Add(lTShoppingCartItem.TArticle.Name, lTShoppingCartItem.TArticle.PromoMaxQuantity)
                     End If
 
                     ' The freed quantity is the remaining maximum plus what this item held.
-                    ' Example: PromoMaxQuantity 4 and PromoQuantity 6 give 10. Several deleted
-                    ' items with the same name add up.
-                    lDictionary(lTShoppingCartItem.TArticle.Name) += lTShoppingCartItem.TArticle.PromoMaxQuantity + lTShoppingCartItem.PromoQuantity
+                    ' Example: PromoMaxQuantity 4 and PromoQuantity 6 give 10. The remaining
+                    ' maximum counts once per name, and each deleted item's PromoQuantity adds up.
+                    lDictionary(lTShoppingCartItem.TArticle.Name) += lTShoppingCartItem.PromoQuantity
 
                 End If
 
@@ -601,8 +606,8 @@ Partial Public Class PBLMainExt
                                                                                pArticleName:=pTShoppingCartItem.TArticle.Name,
                                                                                pReservedQuantity:=pNewQuantity)
                     ' The server's ReturnCode becomes the result. A nonzero code leaves the item's
-                    ' quantities untouched. The code only reaches the caller when pOldQuantity is
-                    ' 0, because otherwise the save below replaces it.
+                    ' quantities untouched. A nonzero code is kept even when the save below
+                    ' succeeds.
                     TShoppingCartActiveItemQuantityChanged = lTWMSPPReservedStruct.TGLBReturn.ReturnCode
 
                     If TShoppingCartActiveItemQuantityChanged = 0 Then
@@ -632,7 +637,11 @@ Partial Public Class PBLMainExt
             ' An old quantity of 0 skips the save, so the carts file is not written for this
             ' change.
             If pOldQuantity <> 0 Then
-                TShoppingCartActiveItemQuantityChanged = XmlTShoppingCartCollObsWrite()
+                If TShoppingCartActiveItemQuantityChanged = 0 Then
+                    TShoppingCartActiveItemQuantityChanged = XmlTShoppingCartCollObsWrite()
+                Else
+                    XmlTShoppingCartCollObsWrite()
+                End If
 
                 If TShoppingCartActiveItemQuantityChanged = 0 Then
                     lMessage = "1.2"
