@@ -249,6 +249,30 @@ Partial Public Class PBLMainExt
                                     End If
                                 End If
 
+                                ' Fix the quantity if needed
+                                If vTShoppingCartItemType.Quantity < vTShoppingCartItemType.TArticle.MinimumOrderQuantity Then
+                                    ' A quantity below the minimum is raised to the minimum
+                                    ' itself, so 2 with minimum 5 becomes 5. That value is
+                                    ' already a multiple of the minimum, so the Multiply
+                                    ' rounding is not needed on this path.
+                                    vTShoppingCartItemType.Quantity = vTShoppingCartItemType.TArticle.MinimumOrderQuantity
+                                Else
+                                    If vTShoppingCartItemType.TArticle.Multiply Then
+                                        ' With Multiply set, the quantity is rounded up to the
+                                        ' next multiple of MinimumOrderQuantity. For example,
+                                        ' quantity 7 with minimum 5 gives modulo 2, so the
+                                        ' quantity becomes 7 + (5 - 2) = 10. Quantity 10 gives
+                                        ' modulo 0 and stays as it is.
+                                        vModulo = vTShoppingCartItemType.Quantity Mod vTShoppingCartItemType.TArticle.MinimumOrderQuantity
+
+                                        ' vActualArticle.Multiply cannot be based on vActualArticle.MinimumOrderQuantity = 0. PriceComputer checks for that. So ignore this case.
+                                        ' See PriceComputer ArticlePriceLessQuantityArticles procedure for more info on that.
+                                        If vModulo <> 0 Then
+                                            vTShoppingCartItemType.Quantity = vTShoppingCartItemType.Quantity + (vTShoppingCartItemType.TArticle.MinimumOrderQuantity - vModulo)
+                                        End If
+                                    End If
+                                End If
+
                                 ' After this function is finished, the only purpose of the TShoppingCartActiveItem.PromoCode is to be used to find out if an article had a promocode for which 
                                 ' we won, or did not win a specific promo changed price
                                 If vReturnCode = 0 Then
@@ -274,30 +298,6 @@ Partial Public Class PBLMainExt
                                                 vTShoppingCartItemType.PromoQuantity = vTWMSPPReservedStruct.ReservedQuantity
                                                 vTShoppingCartItemType.NormalQuantity = vTShoppingCartItemType.Quantity - vTWMSPPReservedStruct.ReservedQuantity
                                             End If
-                                        End If
-                                    End If
-                                End If
-
-                                ' Fix the quantity if needed
-                                If vTShoppingCartItemType.Quantity < vTShoppingCartItemType.TArticle.MinimumOrderQuantity Then
-                                    ' A quantity below the minimum is raised to the minimum
-                                    ' itself, so 2 with minimum 5 becomes 5. That value is
-                                    ' already a multiple of the minimum, so the Multiply
-                                    ' rounding is not needed on this path.
-                                    vTShoppingCartItemType.Quantity = vTShoppingCartItemType.TArticle.MinimumOrderQuantity
-                                Else
-                                    If vTShoppingCartItemType.TArticle.Multiply Then
-                                        ' With Multiply set, the quantity is rounded up to the
-                                        ' next multiple of MinimumOrderQuantity. For example,
-                                        ' quantity 7 with minimum 5 gives modulo 2, so the
-                                        ' quantity becomes 7 + (5 - 2) = 10. Quantity 10 gives
-                                        ' modulo 0 and stays as it is.
-                                        vModulo = vTShoppingCartItemType.Quantity Mod vTShoppingCartItemType.TArticle.MinimumOrderQuantity
-
-                                        ' vActualArticle.Multiply cannot be based on vActualArticle.MinimumOrderQuantity = 0. PriceComputer checks for that. So ignore this case.
-                                        ' See PriceComputer ArticlePriceLessQuantityArticles procedure for more info on that.
-                                        If vModulo <> 0 Then
-                                            vTShoppingCartItemType.Quantity = vTShoppingCartItemType.Quantity + (vTShoppingCartItemType.TArticle.MinimumOrderQuantity - vModulo)
                                         End If
                                     End If
                                 End If
