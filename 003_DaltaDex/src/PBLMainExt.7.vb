@@ -144,8 +144,8 @@ Partial Public Class PBLMainExt
                         lFriendlyCode = TShoppingCartActiveItemPromoMaxQuantityChanged(lShoppingCartItem)
                         If lFriendlyCode = 0 Then
                             lVersion = "1.4"
-                            ' After the first successful recalculation the loop ends, so this
-                            ' item's alters and all later items are left as they were.
+                            ' The recalculation has already passed the new maximum to every
+                            ' item and alter with this name, so the loop ends here.
                             Exit For
                         End If
                     End If
@@ -520,6 +520,8 @@ Partial Public Class PBLMainExt
                     Dim lJsonSecondary As String = String.Format(
                 "https://api-prod.cardna.be/parts-v1/{0}/session/{1}/webpad/full/{2}?returnUrl={3}", Me.ApiKeyInformex,
                     Me.SessionIdInformex, Me.UsedLanguage, Me.LocalHost)
+                    lReader.Dispose()
+                    lWebResponse.Dispose()
                     lWebRequest = WebRequest.Create(lJsonSecondary)
 
                     lVersion = "3.1"
@@ -528,9 +530,9 @@ Partial Public Class PBLMainExt
                         lVersion = "3.2"
                     Catch ex As WebException
                         ' A WebException is retried once, in "BEL-nl", and only when the language
-                        ' ends in "en". A WebException from that retry leaves the outer Try and
-                        ' ends in the WebException handler below. Other exceptions here are
-                        ' dropped.
+                        ' ends in "en". A WebException from that retry, or one not retried,
+                        ' leaves the outer Try and ends in the WebException handler below. Other
+                        ' exceptions here are dropped.
                         If Me.UsedLanguage.EndsWith("en") Then
                             lVersion = "3.3"
                             Me.UsedLanguage = "BEL-nl"
@@ -541,6 +543,8 @@ Partial Public Class PBLMainExt
                             lVersion = "3.4"
                             lWebResponse = lWebRequest.GetResponse()
                             lVersion = "3.5"
+                        Else
+                            Throw
                         End If
 
                     Catch ex As Exception
