@@ -174,6 +174,14 @@ Partial Public Class PBLMainExt
 
                 ErrorLocation = "4.0"
 
+                ResponseStreamReader.Dispose()
+                ResponseStream.Dispose()
+                WebResponse.Close()
+
+                ResponseStreamReader = Nothing
+                ResponseStream = Nothing
+                WebResponse = Nothing
+
                 RequestUrl = String.Format("https://api-prod.cardna.be/parts-v1/{0}/session/{1}/webpad/full/{2}?returnUrl={3}", ApiKeyInformex, SessionIdInformex, UsedLanguage, LocalHost)
                 Request = System.Net.WebRequest.Create(RequestUrl)
 
@@ -189,7 +197,7 @@ Partial Public Class PBLMainExt
 
                     ' One retry, and only for a language ending in "en". UsedLanguage keeps
                     ' "BEL-nl" for the rest of this call. WebExceptions for other languages, and
-                    ' every other exception, are swallowed here.
+                    ' every other exception, are passed on to the outer handler.
                     If UsedLanguage.EndsWith("en") Then
 
                         ErrorLocation = "4.3"
@@ -205,9 +213,15 @@ Partial Public Class PBLMainExt
 
                         ErrorLocation = "4.5"
 
+                    Else
+
+                        Throw
+
                     End If
 
                 Catch ex As Exception
+
+                    Throw
 
                 End Try
 
@@ -916,9 +930,10 @@ Einde:
 
                     Else
 
-                        ' Codes other than 0 and -100 skip this endpoint but stay in Res. After
-                        ' the loop, Res therefore holds the last endpoint's result, and a failing
-                        ' last endpoint suppresses the whole table below.
+                        ' Codes other than 0 and -100 skip this endpoint as well. Res is reset to
+                        ' 0 so the other endpoints still fill the table below.
+                        Res = 0
+
                         Continue For
 
                     End If
