@@ -611,10 +611,10 @@ Partial Public Class UCRadGridViewShoppingCartItems
         Dim pTImageStruct As New TImageStruct
 
         pCurrentMethod = "1.0"
-        ' Name must contain a "-", because its second segment is used for the search. For example,
-        ' "AB-123-C" gives "123". Without a "-", pArray(1) throws IndexOutOfRangeException.
+        ' The second "-" segment of the name is used for the search. For example, "AB-123-C" gives
+        ' "123". Without a "-", the whole name is used.
         pArray = pTArticle.Name.Split("-"c)
-        pMatnr = pArray(1)
+        pMatnr = If(pArray.Length > 1, pArray(1), pTArticle.Name)
 
         If Not String.IsNullOrWhiteSpace(pTArticle.ImageUrl) Then
             pCurrentMethod = "1.1"
@@ -636,7 +636,7 @@ Partial Public Class UCRadGridViewShoppingCartItems
             ' around the search page.
             pCurrentMethod = "2.1"
             ' Zoeken van het plaatje op Google
-            Me.ImageWebPageSource = "https://www.google.com/search?q=" & pTArticle.Brand & " " & pArray(1) & "&tbm=isch"
+            Me.ImageWebPageSource = "https://www.google.com/search?q=" & Uri.EscapeDataString(pTArticle.Brand & " " & pMatnr) & "&tbm=isch"
             ' Het plaatje volledig tonen
             Me.WebView2Browser.Height = 500
 
@@ -668,28 +668,34 @@ Partial Public Class UCRadGridViewShoppingCartItems
                 Using pstream = pSaveFileDialog.OpenFile
                     ' The image and delete buttons are left out of the worksheet. The normal and
                     ' promo quantity columns are added only when promo prices are enabled.
-                    GridViewDataColumnImage.IsVisible = False
-                    GridViewDataColumnDelete.IsVisible = False
-                    If IsEnabledPromoPrices Then
-                        GridViewDataColumnNormalQuantity.IsVisible = True
-                        GridViewDataColumnPromoQuantity.IsVisible = True
-                    End If
-                    pGridViewDocumentExportOptions = New GridViewDocumentExportOptions
-                    ' Remove FooterGrid
-                    pGridViewDocumentExportOptions.ShowColumnFooters = False
-                    pGridViewDocumentExportOptions.ShowColumnHeaders = True
-                    ' Remove Group Footers
-                    pGridViewDocumentExportOptions.ShowGroupFooters = False
-                    pGridViewDocumentExportOptions.AutoFitColumnsWidth = True
-                    ' Numbers and dates are written using the user's current culture.
-                    pGridViewDocumentExportOptions.Culture = System.Threading.Thread.CurrentThread.CurrentCulture
-                    RadGridViewShoppingCartItems.ExportToXlsx(pstream, pGridViewDocumentExportOptions)
-                    ' This resets the columns to their XAML defaults, not to the visibility they
-                    ' had before the export.
-                    GridViewDataColumnImage.IsVisible = True
-                    GridViewDataColumnDelete.IsVisible = True
-                    GridViewDataColumnNormalQuantity.IsVisible = False
-                    GridViewDataColumnPromoQuantity.IsVisible = False
+                    Dim pImageVisible As Boolean = GridViewDataColumnImage.IsVisible
+                    Dim pDeleteVisible As Boolean = GridViewDataColumnDelete.IsVisible
+                    Dim pNormalQuantityVisible As Boolean = GridViewDataColumnNormalQuantity.IsVisible
+                    Dim pPromoQuantityVisible As Boolean = GridViewDataColumnPromoQuantity.IsVisible
+                    Try
+                        GridViewDataColumnImage.IsVisible = False
+                        GridViewDataColumnDelete.IsVisible = False
+                        If IsEnabledPromoPrices Then
+                            GridViewDataColumnNormalQuantity.IsVisible = True
+                            GridViewDataColumnPromoQuantity.IsVisible = True
+                        End If
+                        pGridViewDocumentExportOptions = New GridViewDocumentExportOptions
+                        ' Remove FooterGrid
+                        pGridViewDocumentExportOptions.ShowColumnFooters = False
+                        pGridViewDocumentExportOptions.ShowColumnHeaders = True
+                        ' Remove Group Footers
+                        pGridViewDocumentExportOptions.ShowGroupFooters = False
+                        pGridViewDocumentExportOptions.AutoFitColumnsWidth = True
+                        ' Numbers and dates are written using the user's current culture.
+                        pGridViewDocumentExportOptions.Culture = System.Threading.Thread.CurrentThread.CurrentCulture
+                        RadGridViewShoppingCartItems.ExportToXlsx(pstream, pGridViewDocumentExportOptions)
+                    Finally
+                        ' This resets the columns to the visibility they had before the export.
+                        GridViewDataColumnImage.IsVisible = pImageVisible
+                        GridViewDataColumnDelete.IsVisible = pDeleteVisible
+                        GridViewDataColumnNormalQuantity.IsVisible = pNormalQuantityVisible
+                        GridViewDataColumnPromoQuantity.IsVisible = pPromoQuantityVisible
+                    End Try
                 End Using
             End If
         Catch ex As Exception
