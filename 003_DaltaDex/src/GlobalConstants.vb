@@ -1,5 +1,5 @@
 ''' <summary>
-''' Codes the back end returns for the supplier stock calls (PBLMainExt.16).
+''' Codes the back end returns for the supplier stock calls (PBLMainExt.SupplierStock).
 ''' </summary>
 Public Class GlobalConstants
 

@@ -3,7 +3,7 @@ Imports System.Threading
 Imports Xunit
 
 ''' <summary>
-''' LyBAS01W.WebServer, as PBLMainExt.15 starts it for the Informex callback: a request for the
+''' LyBAS01W.WebServer, as PBLMainExt starts it for the Informex callback: a request for the
 ''' return address gets the responder's text and DataReady follows the answer; another path gets a
 ''' 404 and raises nothing.
 ''' </summary>
