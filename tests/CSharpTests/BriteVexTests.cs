@@ -5,7 +5,7 @@ using BriteVex.STRUCT.EXT;
 using Xunit;
 
 /// <summary>
-/// Job L8 of 001_BriteVex: the article validation record filled from its structure.
+/// 001_BriteVex: the article validation record filled from its structure.
 /// </summary>
 public class BriteVexTests
 {

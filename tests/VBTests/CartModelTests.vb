@@ -6,7 +6,7 @@ Imports DaltaDex.ENUMS
 Imports Xunit
 
 ''' <summary>
-''' D26: the cart model rules of 003_DaltaDex (totals, minimal delivery date, on-demand counts,
+''' The cart model rules of 003_DaltaDex (totals, minimal delivery date, on-demand counts,
 ''' DeepClone, the carts' XML form, the article's price text and steps), reached through the DaltaDex
 ''' assembly.
 ''' </summary>

@@ -3,7 +3,7 @@ Imports DaltaDex
 Imports Xunit
 
 ''' <summary>
-''' D3: LicenseFunctions of 003_DaltaDex, reached through the DaltaDex assembly: the request code
+''' LicenseFunctions of 003_DaltaDex, reached through the DaltaDex assembly: the request code
 ''' the supplier needs, and a licence file that is none. No test makes a licence or a key.
 ''' </summary>
 Public Class LicenseFunctionsTests

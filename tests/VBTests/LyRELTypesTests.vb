@@ -5,11 +5,11 @@ Imports LyREL_TYPES.TYPES
 Imports Xunit
 
 ''' <summary>
-''' Jobs L6, L7 and L9 of 004_LyRELTYPES: error catalogue, relation parameters, licence templates.
+''' 004_LyRELTYPES: error catalogue, relation parameters, licence templates.
 ''' </summary>
 Public Class LyRELTypesTests
 
-    ' L6: description and help by code, from the resources and from literals.
+    ' Description and help by code, from the resources and from literals.
     <Fact>
     Public Sub ErrorCatalogueGivesDescriptionAndHelp()
         Dim lErrors As New LyREL_TYPES.TRELErrorHandling.ErrorDescription
@@ -23,7 +23,7 @@ Public Class LyRELTypesTests
         Assert.Equal(47, lErrors.ErrorHandlerDict.Count)
     End Sub
 
-    ' L7: the 25 relation parameters, each under its key, with type, data type and default.
+    ' The 25 relation parameters, each under its key, with type, data type and default.
     <Fact>
     Public Sub RelationParametersAreRegisteredUnderTheirKeys()
         Dim lParameters As New TRELParameterDescriptionType
@@ -39,7 +39,7 @@ Public Class LyRELTypesTests
         Assert.Equal(TMNMParameterTypeEnum.ParameterType_Pwd, lParameters.ParameterInfoDict(TCDRELParameter.PBL.PBLRelation.cIbanityCertificatePassword).ParameterType)
     End Sub
 
-    ' L9: clearing a licence template line goes through its setter and notifies the binding.
+    ' Clearing a licence template line goes through its setter and notifies the binding.
     <Fact>
     Public Sub LicenceTemplateLineClearEmptiesTheLineAndNotifies()
         Dim lLine As New TRELLicenseTemplateContentLineType With {.Line = "Licence for [VAT]"}

@@ -3,7 +3,7 @@ Imports NorriNix.TYPES
 Imports Xunit
 
 ''' <summary>
-''' Jobs L4-L7 of 002_NorriNix: invoice header, price info, error catalogue, rights.
+''' 002_NorriNix: invoice header, price info, error catalogue, rights.
 ''' </summary>
 Public Class NorriNixTests
 
@@ -25,7 +25,7 @@ Public Class NorriNixTests
         Return lHeader
     End Function
 
-    ' L4: status and type text, and the four flags of fldFlagSet1 (bits 1, 2, 4, 8).
+    ' Status and type text, and the four flags of fldFlagSet1 (bits 1, 2, 4, 8).
     <Fact>
     Public Sub InvoiceHeaderShowsStatusTypeAndFlags()
         Dim lHeader As TINVINVHD2Ext = NewHeader()
@@ -39,7 +39,7 @@ Public Class NorriNixTests
         Assert.False(lHeader.IsExported)
     End Sub
 
-    ' L4: FillStruct then FillType, per struct version: what a version does not carry is reset.
+    ' FillStruct then FillType, per struct version: what a version does not carry is reset.
     <Fact>
     Public Sub UnversionedStructResetsUserAndPeppol()
         Dim lCopy As New TINVINVHD2Ext
@@ -87,7 +87,7 @@ Public Class NorriNixTests
         Assert.Equal("x", lCopy.fldDummy_53)
     End Sub
 
-    ' L4: each late-bound pair fills the caller's struct of its own version and reads it back as its
+    ' Each late-bound pair fills the caller's struct of its own version and reads it back as its
     ' typed twin does.
     <Fact>
     Public Sub ThriftPairsFillAndReadTheCallersStructOfEachVersion()
@@ -131,7 +131,7 @@ Public Class NorriNixTests
         Return lInfo
     End Function
 
-    ' L5: price info to its struct, with its alternatives one level deep.
+    ' Price info to its struct, with its alternatives one level deep.
     <Fact>
     Public Sub PriceInfoGoesToItsStructWithAlternatives()
         Dim lInfo As TINVArticlePriceInfoType = NewPriceInfo("A1")
@@ -191,7 +191,7 @@ Public Class NorriNixTests
         Assert.Equal("BR-123", lStruct.TARTARTICStruct.fldName)
     End Sub
 
-    ' L6: an error code's description and help; the UnknownError entry is registered.
+    ' An error code's description and help; the UnknownError entry is registered.
     <Fact>
     Public Sub ErrorCatalogueGivesDescriptionAndHelp()
         Dim lErrors As New NorriNix.TINVErrorHandling.ErrorDescription
@@ -205,7 +205,7 @@ Public Class NorriNixTests
         Assert.Equal(27, lErrors.ErrorHandlerDict.Count)
     End Sub
 
-    ' L7: the six invoice rights, keyed by the constants the screens check.
+    ' The six invoice rights, keyed by the constants the screens check.
     <Fact>
     Public Sub InvoiceRightsAreRegisteredUnderTheirKeys()
         Dim lRights As New TINVSecurityDescriptionType
