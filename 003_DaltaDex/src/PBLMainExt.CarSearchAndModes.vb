@@ -219,10 +219,6 @@ Partial Public Class PBLMainExt
 
                     End If
 
-                Catch ex As Exception
-
-                    Throw
-
                 End Try
 
                 ResponseStream = WebResponse.GetResponseStream

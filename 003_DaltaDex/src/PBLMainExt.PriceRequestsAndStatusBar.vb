@@ -414,11 +414,9 @@ Partial Public Class PBLMainExt
 
                     lPosition = "1.8"
 
-                End If
-            End If
+                    UpdateStatusBarMessage(My.Resources.Price_request_successful, TStatusBarMessageTypeEnum.Info)
 
-            If lReturnCode = 0 AndAlso (lDialogResult = System.Windows.Forms.DialogResult.OK OrElse lDialogResult = System.Windows.Forms.DialogResult.Yes) Then
-                UpdateStatusBarMessage(My.Resources.Price_request_successful, TStatusBarMessageTypeEnum.Info)
+                End If
             End If
 
         Catch lEx As Exception
