@@ -51,8 +51,8 @@ Partial Public Class PBLMainExt
 
                     lTGLBReturnStruct = Await EIF00_RequestStockByArticleName_V0(lItemsToRequest)
 
-                    ' Return codes not listed here are ignored, so that batch stays at the
-                    ' head of the queue.
+                    ' Any other return code ends the loop as well, and that batch stays at
+                    ' the head of the queue for the next run.
                     Select Case CType(lTGLBReturnStruct.ReturnCode, GlobalConstants.PBL00_DialogState)
 
                         Case GlobalConstants.PBL00_DialogState.DialogStateGenericSuccess
@@ -71,9 +71,10 @@ Partial Public Class PBLMainExt
                                 RequestSupplierStockArticleCollObs.Remove(lArticle)
                             Next
 
-                        ' Nothing is removed, so the next pass takes the same first 25 codes
-                        ' again.
+                        ' Nothing is removed and the loop stops, so the next run takes the
+                        ' same first 25 codes again.
                         Case GlobalConstants.PBL00_DialogState.DialogStateGenericError
+                            lContinue = False
 
                         Case GlobalConstants.PBL00_DialogState.DialogStateAborted
                             ' The loop stops and the remaining codes stay queued for a later
@@ -86,6 +87,9 @@ Partial Public Class PBLMainExt
                             For Each lArticle As String In lItemsToRequest
                                 RequestSupplierStockArticleCollObs.Remove(lArticle)
                             Next
+
+                        Case Else
+                            lContinue = False
 
                     End Select
                 End If
@@ -402,6 +406,9 @@ Partial Public Class PBLMainExt
                             End If
 
                         Case Else
+                            ' The result of this transaction cannot be fetched, so it is
+                            ' dropped instead of being polled again.
+                            ActiveStockRequestDict.Remove(lTransactionKvp.Key)
 
                     End Select
                 Else
